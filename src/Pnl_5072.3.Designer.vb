@@ -1,0 +1,49 @@
+Partial Class Pnl_5072
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents lbl_Output2_High As System.Windows.Forms.Label
+    Friend WithEvents CB_Output2_Functions As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Fault_Configuration_Out2 As System.Windows.Forms.Label
+    Friend WithEvents GB_Output1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txt_UnderRange1 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_OverRange1 As System.Windows.Forms.TextBox
+    Friend WithEvents FaultConfigurationOut11 As SWC5090.FaultConfigurationOut1
+    Friend WithEvents lbl_Fault_Configuration_Out1 As System.Windows.Forms.Label
+    Friend WithEvents txt_Fault_Output_Value_Out1 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Fault_Output_Value_Out1 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Otuput1_Functions As System.Windows.Forms.Label
+    Friend WithEvents CB_Output1_Functions As System.Windows.Forms.ComboBox
+    Friend WithEvents lbl_Output1_High As System.Windows.Forms.Label
+    Friend WithEvents txt_Output1_High As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Output1_Low As System.Windows.Forms.Label
+    Friend WithEvents txt_Output1_Low As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Output1_Type As System.Windows.Forms.Label
+    Friend WithEvents CB_Output1_Type As System.Windows.Forms.ComboBox
+    Friend WithEvents Tab_Alarms As System.Windows.Forms.TabPage
+    Friend WithEvents GB_Alarm_Out2 As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_Low_Thr2 As System.Windows.Forms.Label
+    Friend WithEvents txt_OnDelay_2 As System.Windows.Forms.TextBox
+    Friend WithEvents AlarmFaultConfigurationOut21 As SWC5090.AlarmFaultConfigurationOut2
+    Friend WithEvents lbl_High_Hyst2 As System.Windows.Forms.Label
+    Friend WithEvents txt_OffDelay_2 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_OnDelay2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_OffDelay2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_High_Thr2 As System.Windows.Forms.Label
+    Friend WithEvents txt_HighHyst_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_HighThr_2 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_Low_Hyst2 As System.Windows.Forms.Label
+    Friend WithEvents txt_LowHyst_2 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_LowThr_2 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_AlarmCond_2 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Type2 As System.Windows.Forms.Label
+    Friend WithEvents CB_Alr_Condition_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CB_Alr_Fault_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents CB_Alr_Type_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents GB_Alarm_Out1 As System.Windows.Forms.GroupBox
+    Friend WithEvents AlarmFaultConfigurationOut11 As SWC5090.AlarmFaultConfigurationOut1
+    Friend WithEvents txt_OnDelay_1 As System.Windows.Forms.TextBox
+    Friend WithEvents txt_OffDelay_1 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl_OnDelay1 As System.Windows.Forms.Label
+End Class
