@@ -306,6 +306,9 @@ Public Class FormMain
 
         'Initialize D5200 panel
         Main_Pnl_5293.Load_5293()
+        AddHandler Main_Pnl_5072.BT_TimerStart_5072.Click, AddressOf BT_TimerStart_Click
+        AddHandler Main_Pnl_5293.BT_TimerStart.Click, AddressOf BT_TimerStart_Click
+        AddHandler Main_Pnl_5293.Btn_Continuous_Scan.Click, AddressOf BT_TimerStart_Click
 
         'Form layout setup
         ResizePanel()

@@ -4,6 +4,18 @@ Imports System.Drawing.Printing
 
 Public Module General
 
+    Public Enum TTemperatureScale
+        Fahrenheit = 0
+        Celsius = 1
+    End Enum
+
+    ''' <summary>
+    ''' Indexes above d5050 are the D5072 family (models 3-5).
+    ''' </summary>
+    Public Enum D5000Model
+        d5050 = 2
+    End Enum
+
     ''' <summary>
     ''' The number passed to each Model equals its position in the array, and Print.vb matches
     ''' instcode values 1 to 5 against those numbers. Models 1-2 share Pnl_5293 and models 3-5 share
