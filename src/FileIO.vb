@@ -8,7 +8,7 @@ Module FileIO
     Const IniRevision As String = "SWC5090.ini Revision 1.1.0"
     Const ConfigFileKey = "SWC5090 Configuration File Format 1.1.0"
     ''' <summary>
-    ''' Cleared only when the licence is declined on first start, so no settings file is created for
+    ''' Cleared only when the licence is declined, so no settings file is created for
     ''' a user who did not accept.
     ''' </summary>
     Private RewriteIniFile As Boolean = True
@@ -54,6 +54,9 @@ Module FileIO
             End If
         End Try
         If Not IsNothing(iniReader) Then iniReader.Close()
+        ' An ini without an acceptance asks again; the exit question follows the stored flag.
+        If EulaAccepted = 0 AndAlso Not EulaAcceptDeny() Then RewriteIniFile = False : Return False
+        Eula = EulaAccepted <> 0
         IniFileRead = True
     End Function
 
@@ -79,6 +82,28 @@ Module FileIO
             MsgError(ex.Message)
         End Try
         If Not IsNothing(iniWriter) Then iniWriter.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Licence prompt of the first start. Only Accept records the acceptance (stored by
+    ''' IniFileWrite) and enables the exit question.
+    ''' </summary>
+    Public Function EulaAcceptDeny() As Boolean
+        Using frm As New FormEula
+            If frm.ShowDialog() <> DialogResult.OK Then Return False
+        End Using
+        EulaAccepted = 1
+        Eula = True
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Help > EULA: the same text with Close only; nothing changes.
+    ''' </summary>
+    Public Sub EulaShow()
+        Using frm As New FormEula With {.Ask = False}
+            frm.ShowDialog()
+        End Using
     End Sub
 #End Region
 

@@ -110,6 +110,9 @@ Public Class IdentifyPanel
             General.MsgError("")
             Exit Sub
         End If
+        ' The written model becomes the selected one, as after File > Open.
+        General.D5000ModelIndex = General.ModuleInfo.instcode.value
+        FormMain.MainPanelSetup()
         General.ReadModule = True
         FormMain.Main_Pnl_5072.VarsToScreen()
         General.ReadModule = False
