@@ -46,4 +46,5 @@ Partial Class Pnl_5072
     Friend WithEvents txt_OnDelay_1 As System.Windows.Forms.TextBox
     Friend WithEvents txt_OffDelay_1 As System.Windows.Forms.TextBox
     Friend WithEvents lbl_OnDelay1 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Measured_High_Rtd_B As System.Windows.Forms.Label
 End Class
