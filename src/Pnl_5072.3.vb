@@ -34,7 +34,7 @@ Partial Public Class Pnl_5072
         Conversion_Speed()
     End Sub
 
-    Private Sub CB_Integration_Speed_B_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CB_Integration_Speed_B_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Integration_Speed_B.SelectedIndexChanged
 
         ' Reads both speed boxes, like the channel A handler, so the outcome depends on the pair
         ' and not on which box changed.
@@ -397,9 +397,9 @@ Partial Public Class Pnl_5072
         End Select
 
         Thread.Sleep(100)
-
-        ' CalibInfo is sent as it stands, with no Write_*_On_RAM_ChB call after the prompts, then
-        ' stored.
+        Write_Tc_On_RAM_ChB()
+        Write_RTD_On_RAM_ChB()
+        Write_RTD_EXT_On_RAM_ChB()
         D5072Info.CalibInfo.WriteToSerial()
 
         If Serial.ModuleEepromStore() = False Then
@@ -410,7 +410,7 @@ Partial Public Class Pnl_5072
 
     End Sub
 
-    Private Sub Btn_Start_AutoCal_B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Start_AutoCal_B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Start_AutoCal_B.Click
         AutoCalInput2()
     End Sub
 
@@ -418,7 +418,7 @@ Partial Public Class Pnl_5072
         AutoCal1()
     End Sub
 
-    Private Sub Btn_Start_AutoCal_Out2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Start_AutoCal_Out2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Start_AutoCal_Out2.Click
         AutoCal2()
     End Sub
 
@@ -480,6 +480,156 @@ Partial Public Class Pnl_5072
 
         SelectOutputCal = 2
         OutCalibration.Show()
+    End Sub
+
+#End Region
+
+#Region "SERIAL AND CALIBRATION COPIES"
+
+    Friend Function ConfigReadFromSerial() As Boolean
+        Return D5072Info.ConfigInfo.ReadFromSerial()
+    End Function
+
+    Friend Function CalibReadFromSerial() As Boolean
+        Return D5072Info.CalibInfo.ReadFromSerial()
+    End Function
+
+    Friend Function DebugReadFromSerial() As Boolean
+        Return D5072Info.DebugInfo.ReadFromSerial()
+    End Function
+
+    ''' <summary>
+    ''' Sends ConfigInfo as it stands; the caller has already run VarsFromScreen.
+    ''' </summary>
+    Friend Function ConfigWriteToSerial() As Boolean
+        Return D5072Info.ConfigInfo.WriteToSerial()
+    End Function
+
+    Friend Function DebugWriteToSerial() As Boolean
+        DebugFromScreen()
+        Return D5072Info.DebugInfo.WriteToSerial()
+    End Function
+
+    Friend Function CalibWriteToSerial() As Boolean
+        CalibFromScreen()
+        Return D5072Info.CalibInfo.WriteToSerial()
+    End Function
+
+    Friend Function ModBusWriteToSerial() As Boolean
+        Return ModbusInfo.WriteSerial()
+    End Function
+
+    ''' <summary>
+    ''' Debug controls into DebugInfo. Switch bits: Inputswitch 1 = input A, 2 = input B;
+    ''' OutputSwitch 1 = output 1, 2 = output 2 (as AutoCal1/AutoCal2 and OutCalibration use them);
+    ''' ledSwitch 1 = LED, 2 = relay 1, 4 = relay 2, 8 = fault bus.
+    ''' </summary>
+    Private Sub DebugFromScreen()
+        Channel_A.Input_Debug()
+        Channel_B.Input_Debug_ChB()
+        With D5072Info.DebugInfo
+            .Inputswitch.FromBooleanFlag(CBox_Input_A_Switch.Checked, 1)
+            .Inputswitch.FromBooleanFlag(CBox_Input_B_Switch.Checked, 2)
+            .OutputSwitch.FromBooleanFlag(CBox_Output_Switch_Out1.Checked, 1)
+            .OutputSwitch.FromBooleanFlag(CBox_Output_Switch_Out2.Checked, 2)
+            .ForcedValueOut1.value = CInt(Val(txt_Forced_Value_Out1.Text))
+            .ForcedValueOut2.value = CInt(Val(txt_Forced_Value_Out2.Text))
+            .ledSwitch.FromBooleanFlag(CBox_LedSwitch.Checked, 1)
+            .ledSwitch.FromBooleanFlag(CBox_relaySwitch1.Checked, 2)
+            .ledSwitch.FromBooleanFlag(CBox_relaySwitch2.Checked, 4)
+            .ledSwitch.FromBooleanFlag(CBox_faultBus.Checked, 8)
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' All calibration boxes, both channels and both outputs, into CalibInfo (CalibInfo only sends
+    ''' channel B and output 2 for model index 4).
+    ''' </summary>
+    Private Sub CalibFromScreen()
+        Write_Tc_On_RAM_ChA()
+        Write_RTD_On_RAM_ChA()
+        Write_RTD_EXT_On_RAM_ChA()
+        Write_Tc_On_RAM_ChB()
+        Write_RTD_On_RAM_ChB()
+        Write_RTD_EXT_On_RAM_ChB()
+        Write_Out_On_RAM()
+    End Sub
+
+    Private Sub CalibToScreen()
+        Write_Tc_On_RAM_ChA(True)
+        Write_RTD_On_RAM_ChA(True)
+        Write_RTD_EXT_On_RAM_ChA(True)
+        Write_Tc_On_RAM_ChB(True)
+        Write_RTD_On_RAM_ChB(True)
+        Write_RTD_EXT_On_RAM_ChB(True)
+        Write_Out_On_RAM(True)
+    End Sub
+
+    ''' <summary>
+    ''' Copies each box into its CalibInfo value (Val, so an empty box gives 0), or with toScreen
+    ''' the value into its box.
+    ''' </summary>
+    Private Sub CalibBoxes(ByVal toScreen As Boolean, ByVal t() As TextBox, ByVal v() As VarInt32Test)
+        For i As Integer = 0 To t.Length - 1
+            If toScreen Then t(i).Text = CStr(v(i).value) Else v(i).value = CLng(Val(t(i).Text))
+        Next
+    End Sub
+
+    Private Sub CalibBoxes(ByVal toScreen As Boolean, ByVal t() As TextBox, ByVal v() As VarUInt16)
+        For i As Integer = 0 To t.Length - 1
+            If toScreen Then t(i).Text = CStr(v(i).value) Else v(i).value = CUInt(Val(t(i).Text))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The Write_*_On_RAM routines copy one group of calibration boxes into CalibInfo, ready for
+    ''' CalibInfo.WriteToSerial; with toScreen they fill the same boxes from CalibInfo instead.
+    ''' </summary>
+    Private Sub Write_Tc_On_RAM_ChA(Optional ByVal toScreen As Boolean = False)
+        With D5072Info.CalibInfo
+            CalibBoxes(toScreen, {txt_Tc_Forced_Low_A, txt_Tc_Meas_Low_A, txt_Tc_Forced_High_A, txt_Tc_Meas_High_A}, {.TcForced_Low_A, .TcMeasLow_A, .TcForcedHigh_A, .TcMeasHigh_A})
+        End With
+    End Sub
+
+    Private Sub Write_RTD_On_RAM_ChA(Optional ByVal toScreen As Boolean = False)
+        With D5072Info.CalibInfo
+            CalibBoxes(toScreen, {txt_Forced_Low_rtd_A, txt_Measured_Low_rtd_A, txt_Forced_High_Rtd_A, txt_Measured_High_Rtd_A}, {.ForcedLow_Rtd_A, .MeasuredLow_Rtd_A, .ForcedHigh_Rtd_A, .MeasuredHigh_Rtd_A})
+        End With
+    End Sub
+
+    Private Sub Write_RTD_EXT_On_RAM_ChA(Optional ByVal toScreen As Boolean = False)
+        With D5072Info.CalibInfo
+            CalibBoxes(toScreen, {txt_Forced_Ext_Low_rtd_A, txt_Measured_Ext_Low_rtd_A, txt_Forced_Ext_High_Rtd_A, txt_Measured_Ext_High_Rtd_A}, {.ForcedExtLow_Rtd_A, .MeasuredExtLow_Rtd_A, .ForcedExtHigh_Rtd_A, .MeasuredExtHigh_Rtd_A})
+        End With
+    End Sub
+
+    Private Sub Write_Tc_On_RAM_ChB(Optional ByVal toScreen As Boolean = False)
+        With D5072Info.CalibInfo
+            CalibBoxes(toScreen, {txt_Tc_Forced_Low_B, txt_Tc_Meas_Low_B, txt_Tc_Forced_High_B, txt_Tc_Meas_High_B}, {.TcForced_Low_B, .TcMeasLow_B, .TcForcedHigh_B, .TcMeasHigh_B})
+        End With
+    End Sub
+
+    Private Sub Write_RTD_On_RAM_ChB(Optional ByVal toScreen As Boolean = False)
+        With D5072Info.CalibInfo
+            CalibBoxes(toScreen, {txt_Forced_Low_rtd_B, txt_Measured_Low_rtd_B, txt_Forced_High_Rtd_B, txt_Measured_High_Rtd_B}, {.ForcedLow_Rtd_B, .MeasuredLow_Rtd_B, .ForcedHigh_Rtd_B, .MeasuredHigh_Rtd_B})
+        End With
+    End Sub
+
+    Private Sub Write_RTD_EXT_On_RAM_ChB(Optional ByVal toScreen As Boolean = False)
+        With D5072Info.CalibInfo
+            CalibBoxes(toScreen, {txt_Forced_Ext_Low_rtd_B, txt_Measured_Ext_Low_rtd_B, txt_Forced_Ext_High_Rtd_B, txt_Measured_Ext_High_Rtd_B}, {.ForcedExtLow_Rtd_B, .MeasuredExtLow_Rtd_B, .ForcedExtHigh_Rtd_B, .MeasuredExtHigh_Rtd_B})
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Output calibration boxes, as AutoCal1 and AutoCal2 copy them.
+    ''' </summary>
+    Private Sub Write_Out_On_RAM(Optional ByVal toScreen As Boolean = False)
+        With D5072Info.CalibInfo
+            CalibBoxes(toScreen, {txt_Forced_Low_Out_Out1, txt_Out_Meas_Low_Out1, txt_Forced_High_Out_Out1, txt_Out_Meas_High_Out1, _
+                                  txt_Forced_Low_Out_Out2, txt_Out_Meas_Low_Out2, txt_Forced_High_Out_Out2, txt_Out_Meas_High_Out2}, _
+                       {.ForcedLowOut1, .MeasuredLowOut1, .ForcedHigh_Out_Out1, .MeasuredHighOut1, .ForcedLowOut2, .MeasuredLowOut2, .ForcedHigh_Out_Out2, .MeasuredHighOut2})
+        End With
     End Sub
 
 #End Region
