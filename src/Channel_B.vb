@@ -53,7 +53,7 @@ Module Channel_B
                 FormMain.Main_Pnl_5072.CC_SensOutOfRangeB._BoxColorIndex = 0
             End If
             'Input Module Out of Range
-            If D5072Info.InputInfo.RPTA.ToBooleanFlag(64) Then
+            If D5072Info.InputInfo.RPTB.ToBooleanFlag(64) Then
                 FormMain.Main_Pnl_5072.CC_ModuleOutOfRange_B._BoxColorIndex = 1
                 FormMain.Main_Pnl_5072.ArrFaults2(3) = "1"
             Else

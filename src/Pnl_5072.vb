@@ -296,4 +296,332 @@ Partial Public Class Pnl_5072
     ''' </summary>
     Public ArrFaults1() As Object
     Public ArrFaults2() As Object
+
+    ' Monitor graph: one rolling list per curve (input 1, input 2, output 1, output 2); x = 0 starts a new trace.
+    Private GraphLists(3) As ZedGraph.RollingPointPairList
+    ' Data logger: CSV path, start time, rows not yet in the file, and the flag GraphTimer raises at each scan.
+    Private LogFile As String = ""
+    Private LogStart As Date
+    Private LogLines As New List(Of String)
+    Private LogDue As Boolean
+
+    ''' <summary>
+    ''' Hides the two debug pages first, so they become TabArr items 0 and 1 before FormMain_Load
+    ''' shows them again (pwd=Debug/Coll) and Pnl_5293 adds item 2; readies the fault slots and the
+    ''' indicator colours (green, red, grey = idle).
+    ''' </summary>
+    Private Sub Pnl_5072_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        HideTabPageD5000(Tab_Inputs_Debug)
+        HideTabPageD5000(Tab_Outputs_Debug)
+        ReDim ArrFaults1(4)
+        ReDim ArrFaults2(4)
+        ResetFaults()
+        For Each cc As CC_Alarm In AlarmIndicators()
+            cc._BoxColors = New Color() {Color.FromArgb(192, 255, 192), Color.Red, Color.LightGray}
+        Next
+        Stop_()
+    End Sub
+
+    Private Function AlarmIndicators() As CC_Alarm()
+        Return {CC_BurnoutA, CC_InternalFaultA, CC_SensOutOfRangeA, CC_ModuleOutOfRange_A, CC_OutSat_A, _
+                CC_BurnoutB, CC_InternalFaultB, CC_SensOutOfRangeB, CC_ModuleOutOfRange_B, CC_OutSat_B, _
+                CC_Alarm1, CC_Alarm2, CC_Alarm1_2}
+    End Function
+
+    Private Sub ResetFaults()
+        For i As Integer = 0 To 4
+            ArrFaults1(i) = "0"
+            ArrFaults2(i) = "0"
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A reading in tenths: temperatures (TC, RTD) follow the °C/°F scale, other units do not.
+    ''' </summary>
+    Private Function MeasureText(ByVal v As VarInt16, ByVal conn As String) As String
+        If conn = "TC" Or conn = "RTD" Then Return v.ToStringFormat(1)
+        Return (v.value / 10).ToString("0.0", System.Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>
+    ''' New curves for the model (input 2 and output 2 only on index 4) and the logger grid's
+    ''' columns for the model's CSV header.
+    ''' </summary>
+    Friend Sub GraphInizialization()
+        Dim pane As ZedGraph.GraphPane = Zg1.GraphPane
+        Dim names() As String = {"Input 1", "Input 2", "Output 1", "Output 2"}
+        Dim colors() As Color = {Color.Blue, Color.Green, Color.Red, Color.Orange}
+        pane.CurveList.Clear()
+        pane.Title.Text = ""
+        pane.XAxis.Title.Text = "Time [s]"
+        pane.YAxis.Title.Text = "Inputs"
+        pane.Y2Axis.Title.Text = "Outputs [mA]"
+        pane.Y2Axis.IsVisible = True
+        For i As Integer = 0 To 3
+            GraphLists(i) = New ZedGraph.RollingPointPairList(1200)
+            Dim curve As ZedGraph.LineItem = pane.AddCurve(names(i), GraphLists(i), colors(i), ZedGraph.SymbolType.None)
+            curve.IsY2Axis = i >= 2
+            curve.Label.IsVisible = i Mod 2 = 0 Or D5000ModelIndex = 4
+        Next
+        x = 0
+        For Each c As DataGridViewColumn In Dgv1.Columns
+            c.Visible = LogColumns().Contains(LogKey(c))
+        Next
+        Zg1.AxisChange()
+        Zg1.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Adds the last readings to the curves; CBox_Ch1/Ch2/Out1/Out2 choose the curves shown.
+    ''' </summary>
+    Friend Sub GraphCreation()
+        If GraphLists(0) Is Nothing Then GraphInizialization()
+        Dim boxes() As CheckBox = {CBox_Ch1, CBox_Ch2, CBox_Out1, CBox_Out2}
+        Dim v() As Double = {Val(MeasureText(D5072Info.InputInfo.sensTempA, CB_Sensor_Connection_A_1.Text)), _
+                             Val(MeasureText(D5072Info.InputInfo.sensTempB, CB_Sensor_Connection_B_1.Text)), _
+                             D5072Info.DebugInfo.Output1VirutalCurrent.value / 1000, D5072Info.DebugInfo.Output2VirutalCurrent.value / 1000}
+        For i As Integer = 0 To 3
+            If x = 0 Then GraphLists(i).Clear()
+            GraphLists(i).Add(x, v(i))
+            Zg1.GraphPane.CurveList(i).IsVisible = boxes(i).Checked And (i Mod 2 = 0 Or D5000ModelIndex = 4)
+        Next
+        x += FormMain.TickTimer.Interval / 1000
+        Zg1.AxisChange()
+        Zg1.Invalidate()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the readings just received by FormMain's tick and the debug registers (read here):
+    ''' faults, alarm states, virtual currents, error counters and the raw head values that
+    ''' auto-calibration reads; sends a forced output value typed while its switch is on; writes
+    ''' the logger row when GraphTimer has asked for one.
+    ''' </summary>
+    Friend Sub Pnl_5072_Set_Elements()
+        With D5072Info.InputInfo
+            txt_InfoMeasure_A.Text = MeasureText(.sensTempA, CB_Sensor_Connection_A_1.Text)
+            txt_Cold_Junction_Temperature_Measured_A.Text = .coldJunctTempA.ToStringFormat(1)
+            txt_Measured_Value_A.Text = CStr(.Head_A.value)
+            If D5000ModelIndex = 4 Then
+                txt_InfoMeasure_B.Text = MeasureText(.sensTempB, CB_Sensor_Connection_B_1.Text)
+                txt_Cold_Junction_Temperature_Measured_B.Text = .coldJunctTempB.ToStringFormat(1)
+                txt_Measured_Value_B.Text = CStr(.Head_B.value)
+            End If
+        End With
+        Dim debugRead As Boolean = D5072Info.DebugInfo.ReadFromSerial()
+        Channel_A.Evaluation_Faults()
+        Channel_B.Evaluation_Faults_ChB()
+        If debugRead Then
+            With D5072Info.DebugInfo
+                CC_Alarm1._BoxColorIndex = If(.Alarm1State.value <> 0, 1, 0)
+                CC_Alarm2._BoxColorIndex = If(.Alarm2State.value <> 0, 1, 0)
+                CC_Alarm1_2._BoxColorIndex = CC_Alarm2._BoxColorIndex
+                Txt_TheoricalOutput_A.Text = CStr(.Output1VirutalCurrent.value)
+                Txt_TheoricalOutput_B.Text = CStr(.Output2VirutalCurrent.value)
+                Txt_VirtualCurrentOut1.Text = Txt_TheoricalOutput_A.Text
+                Txt_VirtualCurrentOut2.Text = Txt_TheoricalOutput_B.Text
+                Txt_VirtualCurrent_DebugA.Text = Txt_TheoricalOutput_A.Text
+                Txt_VirtualCurrent_DebugB.Text = Txt_TheoricalOutput_B.Text
+                Txt_ModBusErrors.Text = CStr(.ModBusErrors.value)
+                txt_HeadCommErr_A.Text = CStr(.HeadACommError.value)
+                txt_HeadCommErr_B.Text = CStr(.HeadBCommError.value)
+                If CBox_Output_Switch_Out1.Checked AndAlso IsNumber(txt_Forced_Value_Out1.Text) AndAlso CInt(Val(txt_Forced_Value_Out1.Text)) <> .ForcedValueOut1.value Then
+                    .ForcedValueOut1.value = CInt(Val(txt_Forced_Value_Out1.Text))
+                    .ForcedValueOut1.WriteToSerial()
+                End If
+                If CBox_Output_Switch_Out2.Checked AndAlso IsNumber(txt_Forced_Value_Out2.Text) AndAlso CInt(Val(txt_Forced_Value_Out2.Text)) <> .ForcedValueOut2.value Then
+                    .ForcedValueOut2.value = CInt(Val(txt_Forced_Value_Out2.Text))
+                    .ForcedValueOut2.WriteToSerial()
+                End If
+            End With
+        End If
+        If StartLoggerD5000 And LogDue Then
+            LogDue = False
+            AddLogRow()
+            If (Now - LogStart).TotalSeconds >= RecordingTime Then
+                DataRegCompleted = True
+                Stop_Acquire()
+            End If
+        End If
+    End Sub
+
+#Region "DATA LOGGER"
+
+    ''' <summary>
+    ''' The CSV columns of each model, as indexes into the values AddLogRow makes in the order of
+    ''' the index 4 header followed by AlarmA.
+    ''' </summary>
+    Private Function LogColumns() As Integer()
+        Select Case D5000ModelIndex
+            Case 4 : Return {0, 1, 2, 3, 4, 5, 6, 7, 8, 9, 10, 11, 12, 13}
+            Case 5 : Return {0, 1, 3, 4, 5, 6, 7, 8, 14}
+            Case Else : Return {0, 1, 3, 4, 5, 6, 7, 8}
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Which value a grid column shows, from its header text or name (for example "Burnout(CH2)").
+    ''' </summary>
+    Private Function LogKey(ByVal c As DataGridViewColumn) As Integer
+        Dim s As String = (c.HeaderText & " " & c.Name).ToUpper()
+        Dim faults() As String = {"BURNOUT", "SENSOUT", "INTERNAL", "MODULE", "OUTSAT"}
+        Dim ch2 As Boolean = s.Contains("CH2")
+        If s.Contains("TIME") Then Return 0
+        If s.Contains("ALARMB") Then Return 8
+        If s.Contains("ALARMA") Then Return 14
+        For k As Integer = 0 To 4
+            If s.Contains(faults(k)) Then Return If(ch2, 9, 3) + k
+        Next
+        Return If(ch2, 2, 1)
+    End Function
+
+    ''' <summary>
+    ''' One logger row: time, readings, the faults seen since the last row (ArrFaults, then
+    ''' cleared) and the alarm states; into Dgv1 and, in the model's CSV order, into the file.
+    ''' </summary>
+    Private Sub AddLogRow()
+        Dim order() As Integer = {0, 2, 1, 3, 4}
+        Dim vals As New List(Of String)
+        vals.Add((Now - LogStart).TotalSeconds.ToString("0.0", System.Globalization.CultureInfo.InvariantCulture))
+        vals.Add(txt_InfoMeasure_A.Text)
+        vals.Add(txt_InfoMeasure_B.Text)
+        For Each i As Integer In order
+            vals.Add(CStr(ArrFaults1(i)))
+        Next
+        vals.Add(If(D5072Info.DebugInfo.Alarm2State.value <> 0, "1", "0"))
+        For Each i As Integer In order
+            vals.Add(CStr(ArrFaults2(i)))
+        Next
+        vals.Add(If(D5072Info.DebugInfo.Alarm1State.value <> 0, "1", "0"))
+        ResetFaults()
+        If Dgv1.Columns.Count > 0 Then
+            Dim r As Integer = Dgv1.Rows.Add()
+            For Each c As DataGridViewColumn In Dgv1.Columns
+                Dgv1.Rows(r).Cells(c.Index).Value = vals(LogKey(c))
+            Next
+        End If
+        LogLines.Add(String.Join(";", LogColumns().Select(Function(i) vals(i))))
+        Rowcounter += 1
+        SaveData()
+    End Sub
+
+    ''' <summary>
+    ''' Appends the rows not yet written to the logger's CSV file.
+    ''' </summary>
+    Friend Sub SaveData()
+        If LogFile = "" Or LogLines.Count = 0 Then Exit Sub
+        Try
+            File.AppendAllLines(LogFile, LogLines)
+            RowToWriteOnFIle += LogLines.Count
+        Catch ex As Exception
+            MsgError(ex.Message)
+        End Try
+        LogLines.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Start: asks for the CSV (ConfigFileSaveAs writes its header; ModuleFileName stays on the
+    ''' configuration file), then logs every CBox_ScanRate seconds for the chosen days, hours and
+    ''' minutes, starting the scan if it is off. Stop: ends the recording only.
+    ''' </summary>
+    Private Sub Btn_Start_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_Start.Click
+        If StartLoggerD5000 Then
+            Stop_Acquire()
+            Exit Sub
+        End If
+        Dim cfgName As String = ModuleFileName
+        Dim ok As Boolean = False
+        DataRegistrationSaving = True
+        Try
+            ok = ConfigFileSaveAs()
+        Catch ex As Exception
+            MsgError(ex.Message)
+        End Try
+        DataRegistrationSaving = False
+        If ok Then LogFile = ModuleFileName
+        ModuleFileName = cfgName
+        If Not ok Then Exit Sub
+        ScanRate = Val(CBox_ScanRate.Text)
+        RecordingTime = Val(CBox_Days.Text) * 86400 + Val(CBox_Hours.Text) * 3600 + Val(CBox_Min.Text) * 60
+        LogLines.Clear()
+        Rowcounter = 0
+        RowToWriteOnFIle = 0
+        ResetFaults()
+        LogStart = Now
+        LogDue = True
+        DataRegCompleted = False
+        StartLoggerD5000 = True
+        LoggerTimesEnabled(False)
+        GraphTimer.Interval = CInt(Math.Max(500, ScanRate * 1000))
+        GraphTimer.Start()
+        Btn_Start.Text = "Stop"
+        If Not FormMain.TickTimer.Enabled Then
+            If Not ReadModule Then FormComSetup.InitializeComPort()
+            FormMain.TimerStart()
+        End If
+    End Sub
+
+    Private Sub GraphTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GraphTimer.Tick
+        LogDue = True
+    End Sub
+
+    Private Sub Btn_Clear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btn_Clear.Click
+        Dgv1.Rows.Clear()
+    End Sub
+
+#End Region
+
+#Region "START / STOP"
+
+    ''' <summary>
+    ''' Ends the recording: the last rows go to the file.
+    ''' </summary>
+    Friend Sub Stop_Acquire()
+        GraphTimer.Stop()
+        If StartLoggerD5000 Then
+            StartLoggerD5000 = False
+            SaveData()
+        End If
+        LogFile = ""
+        Btn_Start.Text = "Start"
+        LoggerTimesEnabled(True)
+    End Sub
+
+    ''' <summary>
+    ''' Fault and alarm indicators go grey (no reading).
+    ''' </summary>
+    Friend Sub Stop_()
+        For Each cc As CC_Alarm In AlarmIndicators()
+            cc._BoxColorIndex = 2
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The next scan starts a new graph trace.
+    ''' </summary>
+    Friend Sub StopAcq()
+        x = 0
+    End Sub
+
+    ''' <summary>
+    ''' While scanning the configuration is locked; the monitor, the logger and the debug pages
+    ''' stay usable.
+    ''' </summary>
+    Friend Sub EnableFalse()
+        Tab_Configuration.Enabled = False
+    End Sub
+
+    Friend Sub EnableTrue()
+        Tab_Configuration.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' The recording time and scan rate are locked while recording.
+    ''' </summary>
+    Private Sub LoggerTimesEnabled(ByVal enable As Boolean)
+        For Each c As Control In New Control() {CBox_Days, CBox_Hours, CBox_Min, CBox_ScanRate}
+            c.Enabled = enable
+        Next
+    End Sub
+
+#End Region
 End Class
