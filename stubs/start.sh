@@ -10,6 +10,7 @@ args=(); presets=()
 for a in "$@"; do case "$a" in pwd=*) args+=("$a");; *) presets+=("$a");; esac; done
 dotnet build -v q -nologo src/SWC5090.vbproj >/dev/null
 dotnet build -v q -nologo stubs/ModuleStandIn/ModuleStandIn.vbproj >/dev/null
+bash stubs/printer.sh
 gcc -shared -fPIC -o stubs/ModuleStandIn/libptyfix.so stubs/ModuleStandIn/ptyfix.c -ldl
 mono stubs/ModuleStandIn/bin/Debug/net48/ModuleStandIn.exe "$model" port=/dev/ttyUSB90 "${presets[@]}" > /tmp/standin.log 2>&1 &
 standin=$!

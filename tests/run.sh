@@ -8,6 +8,8 @@ cd "$(dirname "$0")/.."
 dotnet build -v q -nologo stubs/ModuleStandIn/ModuleStandIn.vbproj >/dev/null || exit 1
 dotnet build -v q -nologo tests/SWC5090.Tests.vbproj 2>&1 | grep -E "error|rror\(s\)" ; [ "${PIPESTATUS[0]}" = 0 ] || exit 1
 gcc -shared -fPIC -o stubs/ModuleStandIn/libptyfix.so stubs/ModuleStandIn/ptyfix.c -ldl || exit 1
+bash stubs/printer.sh
+grep -q "updates.example" /etc/hosts || echo "127.0.0.1 updates.example" >> /etc/hosts
 bin=tests/bin/Debug/net48
 passed=0; failed=0
 for run in first:: decline:: later:: debug:pwd=Debug: coll:pwd=Coll:; do
