@@ -16,5 +16,5 @@ mono stubs/ModuleStandIn/bin/Debug/net48/ModuleStandIn.exe "$model" port=/dev/tt
 standin=$!
 trap 'kill $standin 2>/dev/null || true' EXIT
 for i in $(seq 50); do grep -q '^ready' /tmp/standin.log && break; sleep 0.2; done
-run=(env MONO_IOMAP=all LD_PRELOAD="$PWD/stubs/ModuleStandIn/libptyfix.so" mono src/bin/Debug/net48/SWC5090.exe "${args[@]}")
+run=(env FONTCONFIG_FILE="$PWD/stubs/fonts.conf" MONO_IOMAP=all LD_PRELOAD="$PWD/stubs/ModuleStandIn/libptyfix.so" mono src/bin/Debug/net48/SWC5090.exe "${args[@]}")
 if [ -n "${DISPLAY:-}" ]; then "${run[@]}"; else xvfb-run -a -s "-screen 0 1024x768x24" "${run[@]}"; fi

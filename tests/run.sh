@@ -10,6 +10,7 @@ dotnet build -v q -nologo tests/SWC5090.Tests.vbproj 2>&1 | grep -E "error|rror\
 gcc -shared -fPIC -o stubs/ModuleStandIn/libptyfix.so stubs/ModuleStandIn/ptyfix.c -ldl || exit 1
 bash stubs/printer.sh
 grep -q "updates.example" /etc/hosts || echo "127.0.0.1 updates.example" >> /etc/hosts
+export FONTCONFIG_FILE=$PWD/stubs/fonts.conf
 bin=tests/bin/Debug/net48
 passed=0; failed=0
 for run in first:: decline:: later:: debug:pwd=Debug: coll:pwd=Coll:; do
