@@ -5,12 +5,11 @@
 Public Class FormComSetup
 
     ''' <summary>
-    ''' Opens MainComPort on MainComName unless it is already open there. Runs during start-up
-    ''' detection and before reads and writes, so it shows nothing: when the port cannot be opened
-    ''' the Serial calls return False and the callers report it.
+    ''' Opens MainComPort on MainComName afresh, so a module plugged in again behind the same name
+    ''' answers. Runs during start-up detection and before reads and writes, so it shows nothing:
+    ''' when the port cannot be opened the Serial calls return False and the callers report it.
     ''' </summary>
     Public Shared Sub InitializeComPort()
-        If MainComPort IsNot Nothing AndAlso MainComPort.IsOpen AndAlso MainComPort.PortName = MainComName Then Exit Sub
         OpenComPort(MainComPort, MainComName)
     End Sub
 

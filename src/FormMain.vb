@@ -1228,7 +1228,12 @@ Public Class FormMain
     End Sub
 
     Private Sub Help_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MN_HelpHelp.Click
-        System.Diagnostics.Process.Start(Application.StartupPath & "\manuals\SWC5090_ISM0154.pdf")
+        ' Under Mono on Linux Process.Start opens no document; the desktop's opener does.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & Application.StartupPath & "/manuals/SWC5090_ISM0154.pdf""")
+        Else
+            System.Diagnostics.Process.Start(Application.StartupPath & "\manuals\SWC5090_ISM0154.pdf")
+        End If
     End Sub
 
     Private Sub About(ByVal sender As Object, ByVal e As EventArgs) Handles MN_HelpAbout.Click
@@ -1594,7 +1599,7 @@ Public Class FormMain
             ' Uses Or, not OrElse, so the calibration and debug reads still run after a failed
             ' configuration read. The error box appears once, whichever read failed.
             If Not Main_Pnl_5072.ConfigReadFromSerial() Or Not Main_Pnl_5072.CalibReadFromSerial() Or _
-                    Not Main_Pnl_5072.DebugReadFromSerial() Then
+                    Not Main_Pnl_5072.DebugReadFromSerial() Or Not ModbusInfo.ReadSerial() Then
                 MsgError("Communication Error")
                 MainPanelSetup()
                 BT_Read.Enabled = True

@@ -530,6 +530,8 @@ Partial Public Class Pnl_5072
         End If
         Dim cfgName As String = ModuleFileName
         Dim ok As Boolean = False
+        ' The CSV header names the channels from the strings VarsFromScreen sets, as for Save As.
+        VarsFromScreen()
         DataRegistrationSaving = True
         Try
             ok = ConfigFileSaveAs()

@@ -127,10 +127,9 @@ Public Module StandIn
 
     Public Sub [Stop]()
         If Proc Is Nothing Then Exit Sub
-        If Not Proc.HasExited Then Proc.Kill() : Proc.WaitForExit(5000)
+        ' SIGTERM lets the stand-in remove its /dev link.
+        If Not Proc.HasExited Then Process.Start("kill", "-TERM " & Proc.Id).WaitForExit() : Proc.WaitForExit(5000)
         Proc = Nothing
-        ' The program's port stays open on the vanished pty; the program reopens it on its next job.
-        Threading.Thread.Sleep(200)
     End Sub
 End Module
 
@@ -160,14 +159,27 @@ Public Class AppFixture
             Dim prop = GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             prop.SetValue(Global.SWC5090.My.MyProject.Application, New ObjectModel.ReadOnlyCollection(Of String)(args.Split(" "c)))
         End If
-        If Run = "first" Or Run = "decline" Then File.Delete(IniFilePath.Replace("\", "/"))
+        If Run = "first" Then File.Delete(Ini)
+        ' The declined start sees no ini; the first run's ini is put back for the later start.
+        If Run = "decline" And File.Exists(Ini) Then File.Move(Ini, Ini & ".keep")
         If Run = "first" Then Dialogs.Expect("Accept")
         If Run = "decline" Then Dialogs.Expect("Decline")
+        ' A later start finds the module on the port the first run saved and reads it.
+        If Run = "later" Then StandIn.Start(4) : Dialogs.Expect("Yes", "OK")
         Main.Show()
         Dialogs.Pump(300)
+        StartDialogs = Dialogs.Seen.ToArray()
     End Sub
 
+    ''' <summary>The dialogs of the program's start (licence, detection), whatever tests clear later.</summary>
+    Public Shared StartDialogs As String()
+
+    Private Shared ReadOnly Ini As String = IniFilePath.Replace("\", "/")
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The user quits with File > Exit, which stores SWC5090.ini.
+        If Application.OpenForms.OfType(Of FormMain).Any(Function(f) f.Visible) Then Dialogs.Expect("Yes") : Main.MN_FileExit.PerformClick()
+        If Run = "decline" And File.Exists(Ini & ".keep") Then File.Move(Ini & ".keep", Ini)
         StandIn.Stop()
     End Sub
 End Class

@@ -82,7 +82,8 @@ Module Program
         tcsetattr(slave, 0, termios)
 
         Dim link As New UnixSymbolicLinkInfo(port)
-        If link.Exists AndAlso link.IsSymbolicLink AndAlso Not link.GetContents().Exists Then link.Delete()
+        ' A link left by a killed stand-in points to a freed pty, or to this very pty once reused.
+        If link.Exists AndAlso link.IsSymbolicLink AndAlso (Not link.GetContents().Exists OrElse link.GetContents().FullName = slaveName) Then link.Delete()
         If link.Exists Then
             Console.Error.WriteLine(port & " already exists; choose another with port=")
             Return 1
