@@ -71,11 +71,12 @@ Module FileIO
             iniWriter = New BinaryWriter(File.Open(IniFilePath, FileMode.OpenOrCreate))
             iniWriter.Write(IniRevision)
             iniWriter.Write(EulaAccepted)
-            ' The temperature scale is kept only for models above index 2. Other models store 0.
+            ' The temperature scale is kept only for models above index 2. Other models store the
+            ' default, Celsius (1); 0 would start the next session in Fahrenheit.
             If D5000ModelIndex > 2 Then
                 iniWriter.Write(TemperatureScaleSelected)
             Else
-                iniWriter.Write(0)
+                iniWriter.Write(1)
             End If
             iniWriter.Write(MainComName)
         Catch ex

@@ -24,6 +24,11 @@ Public Module Dialogs
     ''' <summary>The handler returns False while the open dialog is not the one it waits for.</summary>
     Public Sub ExpectWith(ByVal handler As Func(Of Form, Boolean))
         Answers.Enqueue(handler)
+        StartWatching()
+    End Sub
+
+    ''' <summary>Watches on the calling thread, whose message loop runs the program's dialogs.</summary>
+    Public Sub StartWatching()
         If Watcher Is Nothing OrElse WatcherThread IsNot Threading.Thread.CurrentThread Then
             If Watcher IsNot Nothing Then Watcher.Dispose()
             Watcher = New Timer With {.Interval = 150}
@@ -76,7 +81,7 @@ Public Module Dialogs
                 OpenSince.Remove(f)
                 Exit Sub
             End If
-            If Answers.Count = 0 AndAlso (Now - OpenSince(f)).TotalSeconds > 4 AndAlso f.GetType().Name <> "FormSplash" Then
+            If (Now - OpenSince(f)).TotalSeconds > If(Answers.Count = 0, 4, 10) AndAlso f.GetType().Name <> "FormSplash" Then
                 Seen.Add("UNEXPECTED " & Describe(f))
                 OpenSince.Remove(f)
                 f.Close()
@@ -166,6 +171,7 @@ Public Class AppFixture
         If Run = "decline" Then Dialogs.Expect("Decline")
         ' A later start finds the module on the port the first run saved and reads it.
         If Run = "later" Then StandIn.Start(4) : Dialogs.Expect("Yes", "OK")
+        Dialogs.StartWatching()
         Main.Show()
         Dialogs.Pump(300)
         StartDialogs = Dialogs.Seen.ToArray()
