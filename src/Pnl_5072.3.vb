@@ -505,13 +505,14 @@ Partial Public Class Pnl_5072
         Return D5072Info.ConfigInfo.WriteToSerial()
     End Function
 
+    ''' <summary>
+    ''' Sends DebugInfo as it stands; the caller has already run VarsFromScreen.
+    ''' </summary>
     Friend Function DebugWriteToSerial() As Boolean
-        DebugFromScreen()
         Return D5072Info.DebugInfo.WriteToSerial()
     End Function
 
     Friend Function CalibWriteToSerial() As Boolean
-        CalibFromScreen()
         Return D5072Info.CalibInfo.WriteToSerial()
     End Function
 

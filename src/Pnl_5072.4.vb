@@ -693,19 +693,16 @@ Partial Public Class Pnl_5072
     End Sub
 
     ''' <summary>
-    ''' A new connection re-fills the channel's types and units and relabels the alarms that
-    ''' may follow it.
+    ''' A new connection re-fills the channel's types and units; the format routines relabel the
+    ''' alarms that may follow it.
     ''' </summary>
     Private Sub CB_Sensor_Connection_A_1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_Sensor_Connection_A_1.SelectedIndexChanged
         ChAFormat()
-        Gb_Alarm2_SettingLabels()
-        Gb_Alarm1_SettingLabels()
         OnAnyChange(sender, e)
     End Sub
 
     Private Sub CB_Sensor_Connection_B_1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CB_Sensor_Connection_B_1.SelectedIndexChanged
         ChBFormat()
-        Gb_Alarm2_SettingLabels()
         OnAnyChange(sender, e)
     End Sub
 

@@ -376,6 +376,8 @@ Partial Public Class Pnl_5072
     ''' </summary>
     Friend Sub GraphCreation()
         If GraphLists(0) Is Nothing Then GraphInizialization()
+        ' The debug registers hold the output currents drawn here and shown by Set_Elements next.
+        DebugRead = D5072Info.DebugInfo.ReadFromSerial()
         Dim boxes() As CheckBox = {CBox_Ch1, CBox_Ch2, CBox_Out1, CBox_Out2}
         Dim v() As Double = {Val(MeasureText(D5072Info.InputInfo.sensTempA, CB_Sensor_Connection_A_1.Text)), _
                              Val(MeasureText(D5072Info.InputInfo.sensTempB, CB_Sensor_Connection_B_1.Text)), _
@@ -391,11 +393,13 @@ Partial Public Class Pnl_5072
     End Sub
 
     ''' <summary>
-    ''' Shows the readings just received by FormMain's tick and the debug registers (read here):
+    ''' Shows the readings just received by FormMain's tick and the debug registers GraphCreation read:
     ''' faults, alarm states, virtual currents, error counters and the raw head values that
     ''' auto-calibration reads; sends a forced output value typed while its switch is on; writes
     ''' the logger row when GraphTimer has asked for one.
     ''' </summary>
+    Private DebugRead As Boolean
+
     Friend Sub Pnl_5072_Set_Elements()
         With D5072Info.InputInfo
             txt_InfoMeasure_A.Text = MeasureText(.sensTempA, CB_Sensor_Connection_A_1.Text)
@@ -407,10 +411,9 @@ Partial Public Class Pnl_5072
                 txt_Measured_Value_B.Text = CStr(.Head_B.value)
             End If
         End With
-        Dim debugRead As Boolean = D5072Info.DebugInfo.ReadFromSerial()
         Channel_A.Evaluation_Faults()
         Channel_B.Evaluation_Faults_ChB()
-        If debugRead Then
+        If DebugRead Then
             With D5072Info.DebugInfo
                 CC_Alarm1._BoxColorIndex = If(.Alarm1State.value <> 0, 1, 0)
                 CC_Alarm2._BoxColorIndex = If(.Alarm2State.value <> 0, 1, 0)

@@ -12,9 +12,8 @@ Public Module Serial
     ' Time-out for each read of the reply; calls run on the UI thread, also from the 500 ms timer.
     Private Const ReplyTimeout As Integer = 250
     ' sEpWrite command register and the command that stores the module's settings in its EEPROM.
-    ' The module stand-in (stubs/ModuleStandIn) honours the same value.
     Private Const CommandRegister As Integer = 464
-    Public Const EepromStoreCommand As Integer = 7
+    Private Const EepromStoreCommand As Integer = 7
 
     Public Function SerialReadInt16(ByVal code As Integer, ByRef value As Short) As Boolean
         Dim regs() As Integer = Nothing

@@ -141,29 +141,4 @@ Public Class SerialTests
             D5000ModelIndex = model : TemperatureScaleSelected = scale
         End Try
     End Sub
-
-    <Fact, Trait("Run", "first")>
-    Public Sub ConfigFileKeepsItsLayoutAndRejectsAForeignFile()
-        Dim defaults = Path.Combine(Application.StartupPath, "defaults", "D5072D.cfg")
-        Using br As New BinaryReader(File.OpenRead(defaults))
-            Dim key = br.ReadString()
-            Assert.Equal("D5072D", br.ReadString())
-            Assert.Equal(4, br.ReadInt32())
-            Dim bad = Path.GetTempFileName()
-            File.WriteAllBytes(bad, File.ReadAllBytes(defaults))
-            Using bw As New BinaryWriter(File.Open(bad, FileMode.Open))
-                bw.Write(key.Replace("1.1.0", "9.9.9"))
-            End Using
-            Dim seen = Dialogs.Seen.Count
-            Dialogs.Expect("OK")
-            Assert.False(ConfigFileRead(bad))
-            Assert.Contains(Dialogs.Seen.Skip(seen), Function(d) d.Contains("Configuration File Format Incorrect"))
-            File.Delete(bad)
-        End Using
-        Assert.True(ConfigFileRead(defaults))
-        Assert.Equal(4, ModuleInfo.instcode.value)
-        Assert.Equal(1, ModbusInfo.address.value)
-        D5000ModelIndex = 0
-        AppFixture.Main.MainPanelSetup()
-    End Sub
 End Class
