@@ -365,7 +365,7 @@ Partial Public Class Pnl_5072
         Next
         x = 0
         For Each c As DataGridViewColumn In Dgv1.Columns
-            c.Visible = LogColumns().Contains(LogKey(c))
+            c.Visible = LogColumns().Contains(c.Index)
         Next
         Zg1.AxisChange()
         Zg1.Invalidate()
@@ -451,7 +451,7 @@ Partial Public Class Pnl_5072
 
     ''' <summary>
     ''' The CSV columns of each model, as indexes into the values AddLogRow makes in the order of
-    ''' the index 4 header followed by AlarmA.
+    ''' the index 4 header followed by AlarmA, which is also the order of Dgv1's columns.
     ''' </summary>
     Private Function LogColumns() As Integer()
         Select Case D5000ModelIndex
@@ -459,22 +459,6 @@ Partial Public Class Pnl_5072
             Case 5 : Return {0, 1, 3, 4, 5, 6, 7, 8, 14}
             Case Else : Return {0, 1, 3, 4, 5, 6, 7, 8}
         End Select
-    End Function
-
-    ''' <summary>
-    ''' Which value a grid column shows, from its header text or name (for example "Burnout(CH2)").
-    ''' </summary>
-    Private Function LogKey(ByVal c As DataGridViewColumn) As Integer
-        Dim s As String = (c.HeaderText & " " & c.Name).ToUpper()
-        Dim faults() As String = {"BURNOUT", "SENSOUT", "INTERNAL", "MODULE", "OUTSAT"}
-        Dim ch2 As Boolean = s.Contains("CH2")
-        If s.Contains("TIME") Then Return 0
-        If s.Contains("ALARMB") Then Return 8
-        If s.Contains("ALARMA") Then Return 14
-        For k As Integer = 0 To 4
-            If s.Contains(faults(k)) Then Return If(ch2, 9, 3) + k
-        Next
-        Return If(ch2, 2, 1)
     End Function
 
     ''' <summary>
@@ -499,7 +483,7 @@ Partial Public Class Pnl_5072
         If Dgv1.Columns.Count > 0 Then
             Dim r As Integer = Dgv1.Rows.Add()
             For Each c As DataGridViewColumn In Dgv1.Columns
-                Dgv1.Rows(r).Cells(c.Index).Value = vals(LogKey(c))
+                Dgv1.Rows(r).Cells(c.Index).Value = vals(c.Index)
             Next
         End If
         LogLines.Add(String.Join(";", LogColumns().Select(Function(i) vals(i))))
