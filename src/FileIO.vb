@@ -348,5 +348,23 @@ Module FileIO
         End If
 
     End Function
+
+    ''' <summary>
+    ''' Data logger: asks for the CSV file, whose header SaveCsvFile writes, and returns its name, or
+    ''' "" when cancelled. ModuleFileName stays on the configuration file.
+    ''' </summary>
+    Public Function LoggerFileSaveAs() As String
+        Dim cfgName As String = ModuleFileName
+        Dim csv As String = ""
+        DataRegistrationSaving = True
+        Try
+            If ConfigFileSaveAs() Then csv = ModuleFileName
+        Catch ex As Exception
+            MsgError(ex.Message)
+        End Try
+        DataRegistrationSaving = False
+        ModuleFileName = cfgName
+        Return csv
+    End Function
 #End Region
 End Module

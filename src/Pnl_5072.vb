@@ -515,20 +515,11 @@ Partial Public Class Pnl_5072
             Stop_Acquire()
             Exit Sub
         End If
-        Dim cfgName As String = ModuleFileName
-        Dim ok As Boolean = False
         ' The CSV header names the channels from the strings VarsFromScreen sets, as for Save As.
         VarsFromScreen()
-        DataRegistrationSaving = True
-        Try
-            ok = ConfigFileSaveAs()
-        Catch ex As Exception
-            MsgError(ex.Message)
-        End Try
-        DataRegistrationSaving = False
-        If ok Then LogFile = ModuleFileName
-        ModuleFileName = cfgName
-        If Not ok Then Exit Sub
+        Dim csv As String = LoggerFileSaveAs()
+        If csv = "" Then Exit Sub
+        LogFile = csv
         ScanRate = Val(CBox_ScanRate.Text)
         RecordingTime = Val(CBox_Days.Text) * 86400 + Val(CBox_Hours.Text) * 3600 + Val(CBox_Min.Text) * 60
         LogLines.Clear()

@@ -234,27 +234,17 @@ Public Class Pnl_5293
 #Region "Data Logger"
 
     ''' <summary>
-    ''' Asks for the CSV (SaveCsvFile writes its header) and keeps ModuleFileName, which
-    ''' ConfigFileSaveAs overwrites, on the configuration file.
+    ''' Asks for the CSV (LoggerFileSaveAs) and starts the row clock.
     ''' </summary>
     Private Function OpenLog() As Boolean
-        Dim cfgName As String = ModuleFileName
-        OpenLog = False
-        DataRegistrationSaving = True
-        Try
-            OpenLog = ConfigFileSaveAs()
-        Catch ex As Exception
-            MsgError(ex.Message)
-        End Try
-        DataRegistrationSaving = False
-        If OpenLog Then
-            LogFile = ModuleFileName
-            LogT0 = Now
-            NextRow = 0
-            RowCount = 0
-            LB_LogStatus.Text = "Logging to " & LogFile
-        End If
-        ModuleFileName = cfgName
+        Dim csv As String = LoggerFileSaveAs()
+        If csv = "" Then Return False
+        LogFile = csv
+        LogT0 = Now
+        NextRow = 0
+        RowCount = 0
+        LB_LogStatus.Text = "Logging to " & LogFile
+        Return True
     End Function
 
     ''' <summary>
