@@ -824,7 +824,7 @@ Partial Public Class Pnl_5072
 
         FltAll(True)
         RefreshTextBoxes()
-        CalibToScreen()
+        CalibScreen(True)
 
         With D5072Info.DebugInfo
             CBox_Input_A_Switch.Checked = .Inputswitch.ToBooleanFlag(1)
@@ -904,7 +904,7 @@ Partial Public Class Pnl_5072
         SensorTypeB = Cb_Sensor_Type_B.Text
 
         FltAll(False)
-        CalibFromScreen()
+        CalibScreen(False)
         DebugFromScreen()
 
     End Sub

@@ -544,26 +544,16 @@ Partial Public Class Pnl_5072
 
     ''' <summary>
     ''' All calibration boxes, both channels and both outputs, into CalibInfo (CalibInfo only sends
-    ''' channel B and output 2 for model index 4).
+    ''' channel B and output 2 for model index 4), or with toScreen from CalibInfo into the boxes.
     ''' </summary>
-    Private Sub CalibFromScreen()
-        Write_Tc_On_RAM_ChA()
-        Write_RTD_On_RAM_ChA()
-        Write_RTD_EXT_On_RAM_ChA()
-        Write_Tc_On_RAM_ChB()
-        Write_RTD_On_RAM_ChB()
-        Write_RTD_EXT_On_RAM_ChB()
-        Write_Out_On_RAM()
-    End Sub
-
-    Private Sub CalibToScreen()
-        Write_Tc_On_RAM_ChA(True)
-        Write_RTD_On_RAM_ChA(True)
-        Write_RTD_EXT_On_RAM_ChA(True)
-        Write_Tc_On_RAM_ChB(True)
-        Write_RTD_On_RAM_ChB(True)
-        Write_RTD_EXT_On_RAM_ChB(True)
-        Write_Out_On_RAM(True)
+    Private Sub CalibScreen(ByVal toScreen As Boolean)
+        Write_Tc_On_RAM_ChA(toScreen)
+        Write_RTD_On_RAM_ChA(toScreen)
+        Write_RTD_EXT_On_RAM_ChA(toScreen)
+        Write_Tc_On_RAM_ChB(toScreen)
+        Write_RTD_On_RAM_ChB(toScreen)
+        Write_RTD_EXT_On_RAM_ChB(toScreen)
+        Write_Out_On_RAM(toScreen)
     End Sub
 
     ''' <summary>
