@@ -23,9 +23,9 @@ Partial Public Class Pnl_5072
         Dim High_first_value As Double = Double.Parse(txt_Output1_High.Text, New CultureInfo("en-US"))
         Dim low_second_value As Double = Double.Parse(txt_Output1_Low.Text, New CultureInfo("en-US"))
 
-        ' Strictly lower than the smaller of Low and High, so the check holds whichever way the
-        ' output scale runs. Example: with Low 4 and High 20, 3.8 passes and 4 fails.
-        If Double.Parse(txt_UnderRange1.Text, New CultureInfo("en-US")) < Math.Min(High_first_value, low_second_value) Then
+        ' Not above the smaller of Low and High, so the check holds whichever way the output
+        ' scale runs. Example: with Low 4 and High 20, 3.8 and 4 pass and 4.2 fails.
+        If Double.Parse(txt_UnderRange1.Text, New CultureInfo("en-US")) <= Math.Min(High_first_value, low_second_value) Then
             Return True
         Else
             MsgBox("Under Range must be lower than UpScale and DownScale Values. " & vbCrLf & _
@@ -43,7 +43,7 @@ Partial Public Class Pnl_5072
         Dim High_first_value As Double = Double.Parse(txt_Output2_High.Text, New CultureInfo("en-US"))
         Dim low_second_value As Double = Double.Parse(txt_Output2_Low.Text, New CultureInfo("en-US"))
 
-        If Double.Parse(txt_UnderRange2.Text, New CultureInfo("en-US")) < Math.Min(High_first_value, low_second_value) Then
+        If Double.Parse(txt_UnderRange2.Text, New CultureInfo("en-US")) <= Math.Min(High_first_value, low_second_value) Then
             Return True
         Else
             MsgBox("Under Range must be lower than UpScale and DownScale Values. " & vbCrLf & _

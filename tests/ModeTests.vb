@@ -170,10 +170,24 @@ Public Class ModeTests
         StartModule(4, "73=250", "78=250")
         Identify("D5072D", "25,0")
         Dim c = Main.Collaudo1
+        P.TabControl1.SelectedTab = P.Tab_Outputs_Debug     ' step 1: the page shows once chosen again
+        P.TabControl1.SelectedTab = P.Tab_Inputs_Debug
+        P.CB_AutoCalSensor_A.Text = "TC"
+        AtPromptSetReadingThenOk("valore 100 μV", 98)
+        AtPromptSetReadingThenOk("valore 50000 μV", 50012)
+        P.Btn_Start_AutoCal_A.PerformClick()
+        Assert.True(Main.TickTimer.Enabled)                 ' the input 1 calibration started the scan
         For i = 1 To 4
             c.B_instructions.PerformClick()
         Next
         Assert.StartsWith("Verifica LED", c.T_instructions.Text)
+        Assert.True(Main.BT_Write.Enabled)                  ' the scan ended with the step
+        P.CBox_LedSwitch.Checked = True
+        P.CBox_relaySwitch1.Checked = True
+        Dialogs.Expect("Yes", "Yes")                        ' the 0..0 default spans of both inputs
+        Main.BT_Write.PerformClick()
+        Assert.Equal(0, Dialogs.Pending)
+        Assert.Equal(1 + 2, Register(530))
         c.B_instructions_back.PerformClick()
         Assert.StartsWith("Calibrazione Uscita 2", c.T_instructions.Text)
         c.B_instructions.PerformClick()

@@ -250,6 +250,16 @@ Public Class MonitorTests
         Assert.False(File.Exists(cfg))
         ReadStandIn(3, "164=20000")
         Assert.Equal("20000", q.txt_OverRange1.Text)
+        q.CB_Output1_Type.Text = "0-20 mA Source"             ' Under Range 0 equals Low 0
+        Dialogs.Expect("Yes", "Yes", "OK")                     ' rewrite?, the 0..0 input span
+        M.BT_Write.PerformClick()
+        Assert.True(Said("written successfully"))
+        q.txt_UnderRange1.Text = "100"
+        Dialogs.Clear()
+        Dialogs.Expect("Yes", "OK")
+        M.BT_Write.PerformClick()
+        Assert.True(Said("Under Range must be lower"))
+        Assert.False(Said("written successfully"))
     End Sub
 
     <Fact, Trait("Run", "first")>
