@@ -55,8 +55,8 @@ Public Class Collaudo
     End Function
 
     ''' <summary>
-    ''' Shows step n, with a scan a calibration started stopped. The last step reads the module
-    ''' back without the reload question (TestPhase) and passes if it reports the written model.
+    ''' Shows step n. The last step reads the module back without the reload question (TestPhase)
+    ''' and passes if the module reports the model it was written as.
     ''' </summary>
     Private Sub ShowStep(ByVal n As Integer)
         If FormMain.TickTimer.Enabled Then FormMain.TimerStop()

@@ -170,7 +170,7 @@ Public Class ModeTests
         StartModule(4, "73=250", "78=250")
         Identify("D5072D", "25,0")
         Dim c = Main.Collaudo1
-        P.TabControl1.SelectedTab = P.Tab_Outputs_Debug     ' step 1: the page shows once chosen again
+        P.TabControl1.SelectedTab = P.Tab_Outputs_Debug     ' under Mono the first page shows once another was chosen
         P.TabControl1.SelectedTab = P.Tab_Inputs_Debug
         P.CB_AutoCalSensor_A.Text = "TC"
         AtPromptSetReadingThenOk("valore 100 μV", 98)
