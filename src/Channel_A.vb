@@ -87,7 +87,7 @@ Module Channel_A
             Case 1
                 FormMain.Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD 2 Wires"
             Case 2
-                FormMain.Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD 3 Wiresw"
+                FormMain.Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD 3 Wires"
             Case 3
                 FormMain.Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD 4 Wires"
             Case 4

@@ -80,7 +80,7 @@ Module Channel_B
             Case 1
                 FormMain.Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "RTD 2 Wires"
             Case 2
-                FormMain.Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "RTD 3 Wiresw"
+                FormMain.Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "RTD 3 Wires"
             Case 3
                 FormMain.Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "RTD 4 Wires"
             Case 4

@@ -212,7 +212,7 @@ Public Class CustomSensor_Panel
 
 
                 '************************* If check for correct type in values***************************
-                If CStr(dgvCustomC.Rows(HbC).Cells(LbC).Value).Contains(",") Or CStr(dgvCustomC.Rows(HbC).Cells(LbC).Value).Contains(".") Then
+                If Convert.ToString(dgvCustomC.Rows(HbC).Cells(LbC).Value).Contains(",") Or Convert.ToString(dgvCustomC.Rows(HbC).Cells(LbC).Value).Contains(".") Then
                     MsgBox("There are some errors in Custom Sensor" & _
                            " configuration" & vbNewLine & _
                            "Check the value in the highlighted cell." & _
@@ -331,11 +331,11 @@ Public Class CustomSensor_Panel
 
 
             If CB_Step.Items.Count > 0 Then
-                ' Index 0 is the finest step. Setting it raises SelectedIndexChanged, which
-                ' re-lays the grid without asking, and CurrentSelectedIndex is reset so the next
-                ' user change is compared with it.
-                CB_Step.SelectedIndex = 0
+                ' Index 0 is the finest step. CurrentSelectedIndex is reset first, so setting the
+                ' index raises SelectedIndexChanged, which re-lays the grid without asking, and the
+                ' next user change is compared with it.
                 CurrentSelectedIndex = 0
+                CB_Step.SelectedIndex = 0
                 CB_Step.Text = CB_Step.Items(0)
 
             Else
@@ -354,7 +354,7 @@ Public Class CustomSensor_Panel
         LbcLast = 0
         If IsNumber(txtTmax.Text) And IsNumber(txtTmin.Text) And IsNumber(CB_Step.Text) Then
 
-            HbCLast = Math.Floor((CDbl(txtTmax.Text) - CDbl(txtTmin.Text)) / CB_Step.SelectedItem / 10)
+            HbCLast = Math.Floor(((CDbl(txtTmax.Text) - CDbl(txtTmin.Text)) / CB_Step.SelectedItem + 1) / 10)
             ' For 0 to 100 at step 10: 11 points, HbCLast = 1 and TminCell = 1, so row 0 and cell
             ' 0 of row 1 stay editable and every later cell is greyed, locked and emptied.
             TminCell = (((CDbl(txtTmax.Text) - CDbl(txtTmin.Text)) / CB_Step.SelectedItem + 1) Mod 10)
@@ -396,7 +396,8 @@ Public Class CustomSensor_Panel
         SelectedStep()
     End Sub
     Private Sub CB_Step_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Step.SelectedIndexChanged
-        SelectedStep()
+        ' A user's pick is laid out by SelectionChangeCommitted once confirmed.
+        If CB_Step.SelectedIndex = CurrentSelectedIndex Then SelectedStep()
     End Sub
     Private Sub ChangeTemperatureScale(ByVal Dgv As DataGridView, ByVal Tmin As Double, ByVal Tmax As Double, ByVal Tstep As Double, ByVal TempScale As String)
         Dim gg, HbcMax, LbcMax, Lbc, Hbc As Integer

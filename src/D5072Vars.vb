@@ -762,6 +762,8 @@ Public Class D5072Vars
                 'Characteristics values:
                 ReadFromSerialCustom = True
                 FormMain.Main_Pnl_5072.CustomSensor_Panel1.LoadCustom()
+                ' WriteToFile leaves the curve block out when no curve was set, so the file ends here.
+                If br.BaseStream.Position = br.BaseStream.Length Then Return True
 
                 ' Custom has no register address and only carries one file value at a time. The
                 ' curve block holds, in order: Tmin, Tmax, step index, cbxCustom index, value
@@ -777,7 +779,8 @@ Public Class D5072Vars
                 'Step
                 Custom.ReadFromFile(br)
                 ' Setting SelectedIndex outside the combo's item range throws. The catch then
-                ' returns False before the grid is filled.
+                ' returns False before the grid is filled. The loaded step counts as confirmed.
+                FormMain.Main_Pnl_5072.CustomSensor_Panel1.CurrentSelectedIndex = Custom.value
                 FormMain.Main_Pnl_5072.CustomSensor_Panel1.CB_Step.SelectedIndex = Custom.value
                 Dim Step1 As String = FormMain.Main_Pnl_5072.CustomSensor_Panel1.CB_Step.Text
 
@@ -905,7 +908,8 @@ Public Class D5072Vars
                 CustomData.WriteToFile(bw)
 
                 ' The curve block below is written only when Tmin and Tmax are numbers and a step
-                ' is selected. Otherwise nothing follows TagII from this method.
+                ' is selected. Otherwise nothing follows TagII from this method, and ReadFromFile
+                ' stops there.
                 TagI.WriteToFile(bw)
                 TagII.WriteToFile(bw)
 

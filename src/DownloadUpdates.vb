@@ -42,7 +42,7 @@ Module DownloadUpdates
         Dim encoding As New System.Text.UTF8Encoding()
         localString = encoding.GetString(response)
 
-        If (localString.Length <> 3) Then
+        If (localString.Length <> 3) OrElse Not IsNumeric(localString) Then
             Return -1
         End If
 
@@ -95,6 +95,7 @@ Module DownloadUpdates
         FormMain.StatusProgress.Style = ProgressBarStyle.Blocks
         FormUpdates.TX_Download.Text = ""
         FormMain.StatusProgress.Value = 0
+        DirectCast(sender, WebClient).Dispose()
 
         If (IsNothing(e.Error) = False) Then
             UpdateDone = UpdateDoneTypes.UpdateError
@@ -107,9 +108,9 @@ Module DownloadUpdates
     Friend Function UpdateSoftware() As Boolean
         UpdateDone = UpdateDoneTypes.UpdateNone
 
-        Dim FUP As New FormUpdates()
-        FUP.ShowDialog()
-        FUP.Dispose()
+        ' The default instance is shown, as DownLoad and its callbacks write to it.
+        FormUpdates.ShowDialog()
+        FormUpdates.Dispose()
 
         If (UpdateDone = UpdateDoneTypes.UpdateError) Then
             General.MsgError("Error retrieving information from Contoso Server")

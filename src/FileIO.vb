@@ -116,12 +116,6 @@ Module FileIO
         Dim tmpstr As String
         Try
             binReader = New BinaryReader(File.Open(filename, FileMode.Open))
-            ' The form is reset after the file opens but before the key is checked, so a file with
-            ' the wrong format still clears the current settings.
-            FormMain.VariablesInizialization()
-            FormMain.CheckBoxesInizialization()
-            FormMain.TextBoxesInizialization()
-            FormMain.ComboBoxesInizialization()
 
             tmpstr = binReader.ReadString
             If tmpstr <> ConfigFileKey Then
@@ -129,6 +123,12 @@ Module FileIO
                 binReader.Close()
                 Return False
             End If
+            ' The form is reset once the key has matched, so a file with the wrong format keeps the
+            ' current settings.
+            FormMain.VariablesInizialization()
+            FormMain.CheckBoxesInizialization()
+            FormMain.TextBoxesInizialization()
+            FormMain.ComboBoxesInizialization()
             ' This is the model name stored by ConfigFileWrite. It is read only to advance the
             ' stream.
             tmpstr = binReader.ReadString

@@ -949,12 +949,6 @@ Public Class FormMain
     ''' <remarks></remarks>
     Private Sub MN_FileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN_FileOpen.Click
 
-        AnyChange = False
-
-        Btn_Read = True
-        'Disable Star Function for reading module configuration 
-        ReadModule = False
-        Star = False
         Dim ModuleFileName As String
         ModuleFileName = ConfigFileOpenDialog()
 
@@ -967,6 +961,13 @@ Public Class FormMain
                 Exit Sub
             End If
         End If
+
+        AnyChange = False
+
+        Btn_Read = True
+        'Disable Star Function for reading module configuration 
+        ReadModule = False
+        Star = False
 
         ' A failed read redraws the current model's layout with its existing values.
         If Not ConfigFileRead(ModuleFileName) Then
@@ -1012,8 +1013,8 @@ Public Class FormMain
         UpdateTitle()
         MN_ModuleIdentify.Enabled = True
 
-        ' Btn_Read, ReadModule and Star are set back only on this path. The early exits above
-        ' return with the values set at the top.
+        ' Btn_Read, ReadModule and Star are set back only on this path. The early exits after the
+        ' reload question return with the values set there.
         Btn_Read = False
 
         'Re-enable Star Function after reading
@@ -1323,15 +1324,14 @@ Public Class FormMain
     ''' <remarks></remarks>
     Private Sub ModuleD5072D_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MN_ModuleModelD5072D.Click
 
-        Star = False
-        AnyChange = False
-
         If D5000ModelIndex > 0 Then
             If Not MsgYesNo("Configuration will be reset to D5072D Default!" & vbCrLf & _
                      " Proceed?") Then
                 Exit Sub
             End If
         End If
+        Star = False
+        AnyChange = False
 
         Dim tstmi As ToolStripMenuItem
         tstmi = (DirectCast(sender, ToolStripMenuItem))
@@ -1378,15 +1378,14 @@ Public Class FormMain
     ''' <remarks></remarks>
     Private Sub ModuleD5072S_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MN_ModuleModelD5072S.Click
 
-        Star = False
-        AnyChange = False
-
         If D5000ModelIndex > 0 Then
             If Not MsgYesNo("Configuration will be reset to D5072S Default!" & vbCrLf & _
                      " Proceed?") Then
                 Exit Sub
             End If
         End If
+        Star = False
+        AnyChange = False
 
         Dim tstmi As ToolStripMenuItem
         tstmi = (DirectCast(sender, ToolStripMenuItem))
@@ -1428,15 +1427,14 @@ Public Class FormMain
     Private Sub D5073SToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles _
         MN_ModuleModelD5273S.Click
 
-        Star = False
-        AnyChange = False
-
         If D5000ModelIndex > 0 Then
             If Not MsgYesNo("Configuration will be reset to D5273S Default!" & vbCrLf & _
                      " Proceed?") Then
                 Exit Sub
             End If
         End If
+        Star = False
+        AnyChange = False
 
         Dim tstmi As ToolStripMenuItem
         tstmi = (DirectCast(sender, ToolStripMenuItem))
@@ -1520,11 +1518,6 @@ Public Class FormMain
     ''' <remarks></remarks>
     Friend Sub ReadFromModule()
 
-        AnyChange = False
-
-        'Disable Star Function for reading module configuration from Serial
-        Star = False
-        ReadModule = False
         BT_Read.Enabled = False
         BT_Write.Enabled = False
         'Sets the ComPort based on Module (D5000 or D5200)
@@ -1543,6 +1536,12 @@ Public Class FormMain
             Refresh()
 
         End If
+
+        AnyChange = False
+
+        'Disable Star Function for reading module configuration from Serial
+        Star = False
+        ReadModule = False
 
         ' The index is cleared before any serial traffic. Every failure path below then calls
         ' MainPanelSetup with index 0, which shows the no-module layout and re-enables the Read
@@ -1753,6 +1752,14 @@ Public Class FormMain
 
             End If
 
+            'The custom sensor table is checked before the module configuration is erased
+            Dim CustomTable As Boolean = IsNumber(Main_Pnl_5072.CustomSensor_Panel1.txtTmin.Text) And _
+                IsNumber(Main_Pnl_5072.CustomSensor_Panel1.txtTmax.Text) And _
+                Main_Pnl_5072.CustomSensor_Panel1.CB_Step.SelectedItem <> Nothing
+            If CustomTable AndAlso Not Main_Pnl_5072.CustomSensor_Panel1.CustomCheck() Then
+                Exit Sub
+            End If
+
             Main_Pnl_5072.VarsFromScreen()
             'Writing th Write Eeprom setting on Module
             D5072Info.ConfigInfo.sEpWrite.value = 9 ' Setting the bit Invalid magic number on the Modul Eprom
@@ -1761,13 +1768,7 @@ Public Class FormMain
             D5072Info.ConfigInfo.sEpWrite.WriteToSerial()
 
             'Custom Sensor writing procedure
-            If IsNumber(Main_Pnl_5072.CustomSensor_Panel1.txtTmin.Text) And _
-                IsNumber(Main_Pnl_5072.CustomSensor_Panel1.txtTmax.Text) And _
-                Main_Pnl_5072.CustomSensor_Panel1.CB_Step.SelectedItem <> Nothing Then
-
-                If Not Main_Pnl_5072.CustomSensor_Panel1.CustomCheck() Then
-                    Exit Sub
-                End If
+            If CustomTable Then
                 Main_Pnl_5072.CustomSensor_Panel1.SaveCustomOnModule()
 
             End If
@@ -1799,6 +1800,7 @@ Public Class FormMain
         'Store configuration to EEPROM
         If Not ModuleEepromStore() Then
             MsgError("Communication Error")
+            Exit Sub
         End If
 
         AnyChange = False
@@ -2271,6 +2273,13 @@ Public Class FormMain
 
     Private Sub LoadFactorySettings_Click(sender As Object, e As System.EventArgs) Handles LoadFactorySettings.Click
 
+        ' Asked before anything is reset, so a refusal keeps the current configuration.
+        If D5000ModelIndex > 0 Then
+            If Not AskModuleReload("Module Configuration will be reloaded from File!") Then
+                Exit Sub
+            End If
+        End If
+
         ' Fields are reset before the defaults file is read. If the read fails, VarsToScreen shows
         ' the reset values.
         Btn_Read = True
@@ -2296,13 +2305,6 @@ Public Class FormMain
         Reset_ToolStripModuleMenu()
         If fileName = "" Then
             Exit Sub
-        End If
-
-        ' A file name is set only for indices 3 to 5, so the reload question is always asked here.
-        If D5000ModelIndex > 0 Then
-            If Not AskModuleReload("Module Configuration will be reloaded from File!") Then
-                Exit Sub
-            End If
         End If
 
         If Not ConfigFileRead(fileName) Then

@@ -33,7 +33,7 @@ Public Class FormOpenSave
     ''' Inserted after "*." in the file filter and after "." in save names, so it is given without a
     ''' leading dot.
     ''' </summary>
-    Private __Extension As String = "*res"
+    Private __Extension As String = "res"
 
 #End Region
 #Region " INTERNAL DECLARATIONS "
@@ -126,12 +126,15 @@ Public Class FormOpenSave
     Private Sub NewDirectoryNode()
         My.Computer.FileSystem.CreateDirectory(LB_Dir.Text & "\New Directory")
 
-        ' Children are cleared and reloaded from disk so the new folder appears. This assumes
-        ' LB_Dir still shows the selected node's path.
-        TreeFiles.SelectedNode.Nodes.Clear()
-        With TreeFiles.SelectedNode
+        ' Children are cleared and reloaded from disk so the new folder appears. LB_Dir shows the
+        ' selected folder, or the parent folder of a selected file, which is then selected.
+        Dim dirnode As TreeNode = TreeFiles.SelectedNode
+        If dirnode.Tag = NodeFile Then dirnode = dirnode.Parent
+        TreeFiles.SelectedNode = dirnode
+        dirnode.Nodes.Clear()
+        With dirnode
             .Tag = NodeContracted
-            NodeFill(TreeFiles.SelectedNode)
+            NodeFill(dirnode)
         End With
 
     End Sub

@@ -38,8 +38,8 @@ Public Class IdentifyPanel
         D5072Info.InputInfo.ReadFromSerial()
         ' The reading is rounded to one decimal before comparing. The band is inclusive: an entry
         ' of 25 accepts 22.0 to 28.0 and rejects 28.1.
-        If Double.Parse(D5072Info.InputInfo.coldJunctTempA.ToStringFormat(1), New Globalization.CultureInfo("en-US")) > txt_Temp.Text + 3 Or _
-        Double.Parse(D5072Info.InputInfo.coldJunctTempA.ToStringFormat(1), New Globalization.CultureInfo("en-US")) < txt_Temp.Text - 3 Then
+        If Double.Parse(D5072Info.InputInfo.coldJunctTempA.ToStringFormat(1), New Globalization.CultureInfo("en-US")) > Val(txt_Temp.Text) + 3 Or _
+        Double.Parse(D5072Info.InputInfo.coldJunctTempA.ToStringFormat(1), New Globalization.CultureInfo("en-US")) < Val(txt_Temp.Text) - 3 Then
             MsgBox("Attenzione il sensore di temperatura sul Canale 1 potrebbe essere danneggiato." + vbCrLf + _
            " Si prega di verificare", MsgBoxStyle.Critical, "Sensore di Temperatura Ch1")
             Return False
@@ -48,8 +48,8 @@ Public Class IdentifyPanel
         ' The channel 2 sensor is checked only when D5000ModelIndex is 4. Otherwise channel 1
         ' alone decides.
         If D5000ModelIndex = 4 Then
-            If Double.Parse(D5072Info.InputInfo.coldJunctTempB.ToStringFormat(1), New Globalization.CultureInfo("en-US")) > txt_Temp.Text + 3 Or _
-        Double.Parse(D5072Info.InputInfo.coldJunctTempB.ToStringFormat(1), New Globalization.CultureInfo("en-US")) < txt_Temp.Text - 3 Then
+            If Double.Parse(D5072Info.InputInfo.coldJunctTempB.ToStringFormat(1), New Globalization.CultureInfo("en-US")) > Val(txt_Temp.Text) + 3 Or _
+        Double.Parse(D5072Info.InputInfo.coldJunctTempB.ToStringFormat(1), New Globalization.CultureInfo("en-US")) < Val(txt_Temp.Text) - 3 Then
                 MsgBox("Attenzione il sensore di temperatura sul Canale 2 potrebbe essere danneggiato." + vbCrLf + _
                 " Si prega di verificare", MsgBoxStyle.Critical, "Sensore di Temperatura Ch2")
                 Return False
@@ -121,7 +121,7 @@ Public Class IdentifyPanel
         Channel_A.Output_Function()
         Channel_B.Output_Function_ChB()
         FormMain.WriteOnModule()
-        ModBusSettings()
+        If Not ModBusSettings() Then Exit Sub
 
         ' This check runs only after configuration and Modbus settings are already written. A
         ' failure resets D5000ModelIndex and the panel inputs but leaves the module as written.
@@ -139,7 +139,7 @@ Public Class IdentifyPanel
 
     End Sub
 
-    Private Sub ModBusSettings()
+    Private Function ModBusSettings() As Boolean
         ' Defaults go into the form controls first, so the form and ModbusInfo hold the same
         ' values.
         FormModbus.TX_Address.Text = 1
@@ -170,14 +170,16 @@ Public Class IdentifyPanel
         If Not General.MainComPort Is Nothing Then
             If Not FormMain.Main_Pnl_5072.ModBusWriteToSerial() Then
                 General.MsgError("Communication Error")
-                Exit Sub
+                Return False
             End If
 
             If Not Serial.ModuleEepromStore() Then
                 General.MsgError("Communication Error")
+                Return False
             End If
         End If
-    End Sub
+        Return True
+    End Function
 #End Region
 
     Private Sub txt_Temp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_Temp.TextChanged

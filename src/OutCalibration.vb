@@ -10,7 +10,7 @@ Public Class OutCalibration
 
             FormMain.Main_Pnl_5072.txt_Forced_Value_Out1.Text = FormMain.Main_Pnl_5072.txt_Forced_Low_Out_Out1.Text
             lbl_Out_Calibration.Text = "Inserire il valore di corrente letto sul multimetro collegato all'uscita."
-            Btn_Ok_OutCalibration.Enabled = True
+            Btn_Ok_OutCalibration.Enabled = False
             Btn_Ok_OutCalibration.Visible = True
             ' Button1 lies exactly over Btn_Ok_OutCalibration, so only one is shown at a time.
             Button1.Enabled = False
@@ -20,7 +20,7 @@ Public Class OutCalibration
 
             FormMain.Main_Pnl_5072.txt_Forced_Value_Out2.Text = FormMain.Main_Pnl_5072.txt_Forced_Low_Out_Out2.Text
             lbl_Out_Calibration.Text = "Inserire il valore di corrente letto sul multimetro collegato all'uscita."
-            Btn_Ok_OutCalibration.Enabled = True
+            Btn_Ok_OutCalibration.Enabled = False
             Btn_Ok_OutCalibration.Visible = True
             Button1.Enabled = False
             Button1.Visible = False
@@ -36,12 +36,12 @@ Public Class OutCalibration
             FormMain.Main_Pnl_5072.txt_Forced_Value_Out1.Text = FormMain.Main_Pnl_5072.txt_Forced_High_Out_Out1.Text
             FormMain.Main_Pnl_5072.txt_Out_Meas_Low_Out1.Text = txt_Out_Calibration.Text
             lbl_Out_Calibration.Text = "Inserire il valore di corrente letto sul multimetro collegato all'uscita."
-            ' Clearing the box runs the TextChanged check, which re-enables the button; disabling
-            ' must come after this.
+            ' Clearing the box runs the TextChanged check; the buttons are set after it, and the
+            ' second-step button waits for a valid reading.
             txt_Out_Calibration.Text = ""
             Btn_Ok_OutCalibration.Enabled = False
             Btn_Ok_OutCalibration.Visible = False
-            Button1.Enabled = True
+            Button1.Enabled = False
             Button1.Visible = True
 
         Else
@@ -52,7 +52,7 @@ Public Class OutCalibration
             txt_Out_Calibration.Text = ""
             Btn_Ok_OutCalibration.Enabled = False
             Btn_Ok_OutCalibration.Visible = False
-            Button1.Enabled = True
+            Button1.Enabled = False
             Button1.Visible = True
 
         End If
@@ -98,14 +98,16 @@ Public Class OutCalibration
 
     Private Sub txt_Out_Calibration_TextChanged(sender As Object, e As EventArgs) Handles txt_Out_Calibration.TextChanged
 
-        ' Only a non-negative whole number passes; an empty box is allowed so clearing shows no
-        ' message.
+        ' Only a non-negative whole number passes; an empty box shows no message but passes
+        ' neither.
         If (Not IsNumeric(txt_Out_Calibration.Text) Or txt_Out_Calibration.Text.Contains("-") Or txt_Out_Calibration.Text.Contains(".") Or txt_Out_Calibration.Text.Contains(",")) _
         And txt_Out_Calibration.Text <> "" Then
             Btn_Ok_OutCalibration.Enabled = False
+            Button1.Enabled = False
             MsgBox("Please verify the inserted value and retry")
         Else
-            Btn_Ok_OutCalibration.Enabled = True
+            Btn_Ok_OutCalibration.Enabled = txt_Out_Calibration.Text <> ""
+            Button1.Enabled = txt_Out_Calibration.Text <> ""
         End If
     End Sub
 

@@ -91,8 +91,8 @@ Public Class VarInt16
         If flag Then
             Me.value = Me.value Or mask
         Else
-            ' For mask 4 this ANDs with &HFFFB, which also clears any bits above bit 15.
-            Me.value = Me.value And (&HFFFF - mask)
+            ' Clears only the mask bits, so a negative value keeps its sign.
+            Me.value = Me.value And Not mask
         End If
     End Sub
     Friend Function ReadFromSerial() As Boolean

@@ -49,7 +49,7 @@ Public Class VarUInt16
         '
         If TemperatureScaleSelected = TTemperatureScale.Fahrenheit And far = True Then
             ' Converts after clamping, and only when far is set and Fahrenheit is selected.
-            Me.value = CUInt(FahrenheitToCelsius(Me.value))
+            Me.value = CUInt(Math.Max(0, FahrenheitToCelsius(Me.value)))
         End If
         '
     End Sub

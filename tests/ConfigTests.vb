@@ -149,19 +149,21 @@ Public Class ConfigTests
 
     <Fact, Trait("Run", "first")>
     Public Sub WriteStoresEditedFieldsInModulePnl5293()
-        StandIn.Start(2)
+        StandIn.Start(2, "224=0xFFF7")                           ' every fault-mask bit but isolation, bit 15 too
         Read()
         Dim p = Main.Main_Pnl_5293
         p.CC_Tag._Text = "VALVE 12"
         p.CC_LoadCurrNom._Text = "1.250"
         p.CC_IsoResNom._Text = "900"
         p.CC_MonIsoRes._Checked = True
+        p.CC_MonLoadRes._Checked = False
         Write("OK")
         Assert.Contains("Configuration written successfully", SeenText())
-        p.CC_Tag._Text = "" : p.CC_LoadCurrNom._Text = "0.000" : p.CC_IsoResNom._Text = "0" : p.CC_MonIsoRes._Checked = False
+        p.CC_Tag._Text = "" : p.CC_LoadCurrNom._Text = "0.000" : p.CC_IsoResNom._Text = "0" : p.CC_MonIsoRes._Checked = False : p.CC_MonLoadRes._Checked = True
         Read()
         Assert.Equal({"VALVE 12", "1.250", "900"}, {p.CC_Tag._Text, p.CC_LoadCurrNom._Text, p.CC_IsoResNom._Text})
         Assert.True(p.CC_MonIsoRes._Checked)
+        Assert.False(p.CC_MonLoadRes._Checked)
     End Sub
 
     <Fact, Trait("Run", "first")>
@@ -245,8 +247,26 @@ Public Class ConfigTests
             w.Write("not a configuration")
         End Using
         Choose(3)
-        AnswerFileDialog("junk.cfg", False)
+        ' New Directory with a file selected makes the folder beside it, and the tree shows it there.
+        Dim shown As Boolean
+        Dialogs.ExpectWith(Function(f)
+                               Dim d = TryCast(f, FormOpenSave)
+                               If d Is Nothing Then Return False
+                               Dim node = d.TreeFiles.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "")
+                               For Each part In CfgDir.Trim("/"c).Split("/"c).Concat({"junk.cfg"})
+                                   node.Expand()
+                                   node = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = part)
+                               Next
+                               Dim folder = node.Parent
+                               d.TreeFiles.SelectedNode = node
+                               d.BT_NewDirectory.PerformClick()
+                               shown = folder.Nodes.Cast(Of TreeNode).Any(Function(n) n.Text = "New Directory")
+                               d.TreeFiles.SelectedNode = folder.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "junk.cfg")
+                               d.BT_Open.PerformClick()
+                               Return True
+                           End Function)
         Click(AddressOf Main.MN_FileOpen.PerformClick, True, "OK")
+        Assert.True(shown And Directory.Exists(CfgDir & "/New Directory"))
         Assert.Contains("SWC5090 Configuration File Format Incorrect!", SeenText())
         Assert.Equal(3, General.D5000ModelIndex)
     End Sub
@@ -299,6 +319,10 @@ Public Class ConfigTests
             Dim defaults = shown(model)
             P72.Txt_Input_High_Out1.Text = "123.0" : P72.txt_Tag_ChannelI_1.Text = "CHANGED"
             P72.FaultConfigurationOut11.CBox_Burnout_Out1.Checked = Not P72.FaultConfigurationOut11.CBox_Burnout_Out1.Checked
+            If model = 3 Then
+                Click(AddressOf Main.LoadFactorySettings.PerformClick, False, "No")
+                Assert.Equal("CHANGED", P72.txt_Tag_ChannelI_1.Text)
+            End If
             Click(AddressOf Main.LoadFactorySettings.PerformClick, True)
             Assert.Equal(model, General.D5000ModelIndex)
             Assert.Equal(defaults, shown(model))

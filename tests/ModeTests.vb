@@ -88,6 +88,10 @@ Public Class ModeTests
         cal.txt_Out_Calibration.Text = "3990"
         cal.Btn_Ok_OutCalibration.PerformClick()
         Assert.True(Dialogs.WaitFor(Function() Register(523) = 20000))
+        Assert.False(cal.Button1.Enabled)                    ' no reading typed yet
+        Dialogs.Expect("OK")
+        cal.txt_Out_Calibration.Text = "20.5"
+        Assert.False(cal.Button1.Enabled)
         cal.txt_Out_Calibration.Text = "20015"
         cal.Button1.PerformClick()
         Assert.True(cal.IsDisposed OrElse Not cal.Visible)
@@ -151,7 +155,13 @@ Public Class ModeTests
         ' A module that still says D5072S, with its output-1 ranges and Modbus settings off default.
         StartModule(3, "73=250", "78=245", "162=1", "164=2", "16=9", "17=1", "18=13")
         Dim seen = Dialogs.Seen.Count
-        Identify("D5072D", "25")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")   ' decimal comma
+        Try
+            Identify("D5072D", "25,5")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         Assert.All(Dialogs.Seen.Skip(seen), Sub(d) Assert.Contains("span between Input Downscale and Upscale", d))
         Assert.False(Main.IdentifyPanel1.Visible)
         Assert.StartsWith("Calibrazione Ingresso 1", Main.Collaudo1.T_instructions.Text)

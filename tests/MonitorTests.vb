@@ -72,6 +72,14 @@ Public Class MonitorTests
         Return tip.GetToolTip(c)
     End Function
 
+    ''' <summary>The user picks a step in the list, which asks before values outside it are deleted.</summary>
+    Private Shared Sub PickStep(ByVal list As ComboBox, ByVal stepValue As Integer, ByVal answer As String)
+        Dialogs.Expect(answer)
+        list.SelectedItem = stepValue
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+        Assert.Equal(0, Dialogs.Pending)
+    End Sub
+
     Private Shared Function Said(ByVal text As String) As Boolean
         Return Dialogs.Seen.Any(Function(s) s.Contains(text))
     End Function
@@ -187,12 +195,32 @@ Public Class MonitorTests
         q.Btn_Custom_A.PerformClick()
         Assert.True(cs.Visible)
         cs.txtTmin.Text = "0"
+        cs.txtTmax.Text = "90"                                 ' step 1 first: 91 points
+        cs.dgvCustomC.Rows(0).Cells(9).Value = "5000"
+        PickStep(cs.CB_Step, 10, "No")
+        Assert.Equal("5000", CStr(cs.dgvCustomC.Rows(0).Cells(9).Value))
+        PickStep(cs.CB_Step, 10, "Yes")                        ' 10 points fill row 0 exactly
+        Assert.Equal({False, True}, {cs.dgvCustomC.Rows(0).Cells(9).ReadOnly, cs.dgvCustomC.Rows(1).Cells(0).ReadOnly})
         cs.txtTmax.Text = "10"
-        cs.CB_Step.SelectedItem = 10
+        PickStep(cs.CB_Step, 10, "Yes")
         cs.dgvCustomC.Rows(0).Cells(0).Value = "1000"
-        cs.dgvCustomC.Rows(0).Cells(1).Value = "900"
         cs.Btn_Close.PerformClick()
         Assert.True(q.GB_Configuration_A.Visible)
+        ' A table type other than the input's connection stops the write before the module's
+        ' configuration is erased (command 10 on register 464).
+        cs.cbxCustom.Text = "RTD"
+        Dialogs.Expect("Yes", "OK")
+        M.BT_Write.PerformClick()
+        Assert.True(Said("must be the same"))
+        Dim command As New VarUInt16(464, 464, 0)
+        Assert.True(command.ReadFromSerial())
+        Assert.Equal(0, CInt(command.value))
+        cs.cbxCustom.Text = "TC"
+        Dialogs.Clear()
+        Dialogs.Expect("Yes", "OK", "OK")                      ' cell 1 is still empty
+        M.BT_Write.PerformClick()
+        Assert.True(Said("The Inserted value must be an integer."))
+        cs.dgvCustomC.Rows(0).Cells(1).Value = "900"
         Dialogs.Expect("Yes", "OK", "OK")
         M.BT_Write.PerformClick()
         Assert.True(Said("The value must be greater of the previous cell value."))

@@ -138,12 +138,13 @@ Public Class StartTests
     End Sub
 
     ''' <summary>Serves the update stand-in's version file and a harmless SWC5090.exe on updates.example.</summary>
-    Private Shared Function StartUpdateServer() As Process
+    Private Shared Function StartUpdateServer(Optional ByVal version As String = Nothing) As Process
         Dim dir = Path.Combine(Path.GetTempPath(), "swc5090-updates")
         Dim repo = Path.Combine(Application.StartupPath, "..", "..", "..", "..", "stubs", "UpdateServer")
         Directory.CreateDirectory(Path.Combine(dir, "software", "updates"))
         Directory.CreateDirectory(Path.Combine(dir, "download", "sw"))
         File.Copy(Path.Combine(repo, "software", "updates", "swc5090.php"), Path.Combine(dir, "software", "updates", "swc5090.php"), True)
+        If version IsNot Nothing Then File.WriteAllText(Path.Combine(dir, "software", "updates", "swc5090.php"), version)
         File.Copy(Path.Combine(Application.StartupPath, "drivers", "PPC5092.exe"), Path.Combine(dir, "download", "sw", "SWC5090.exe"), True)
         Dim server = Process.Start(New ProcessStartInfo("python3", "-m http.server 80 --bind 127.0.0.1 --directory " & dir) With {.UseShellExecute = False, .RedirectStandardError = True})
         Dialogs.WaitFor(Function()
@@ -188,6 +189,16 @@ Public Class StartTests
         Main.MN_Updates.PerformClick()
         Assert.Contains(Dialogs.Seen, Function(s) s.StartsWith("Error!|Error retrieving information"))
         Assert.Equal(0, Dialogs.Pending)
+        Dim server = StartUpdateServer("n/a")                   ' an answer that is no version
+        Try
+            Dialogs.Clear()
+            Dialogs.Expect("OK")
+            Main.MN_Updates.PerformClick()
+            Assert.Contains(Dialogs.Seen, Function(s) s.StartsWith("Error!|Error retrieving information"))
+        Finally
+            server.Kill()
+            server.WaitForExit()
+        End Try
     End Sub
 
     <Fact, Trait("Run", "first")>
