@@ -69,12 +69,7 @@ Public Class ConfigTests
                 Dim d = TryCast(f, FormOpenSave)
                 If d Is Nothing Then Return False
                 Try
-                Dim node = d.TreeFiles.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "")
-                For Each part In (CfgDir.Trim("/"c).Split("/"c).Concat(If(save, New String() {}, {name})))
-                    node.Expand()
-                    node = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = part)
-                Next
-                d.TreeFiles.SelectedNode = node
+                d.TreeFiles.SelectedNode = CfgNode(d, If(save, New String() {}, {name}))
                 If save Then d.TX_File.Text = name : d.BT_Save.PerformClick() Else d.BT_Open.PerformClick()
                 Catch ex As InvalidOperationException
                     d.Close() ' the folder or file is not listed: the user gives up
@@ -82,6 +77,16 @@ Public Class ConfigTests
                 Return True
             End Function)
     End Sub
+
+    ''' <summary>Opens CfgDir in the dialog's folder tree, then the named entries below it; returns the last node.</summary>
+    Private Shared Function CfgNode(ByVal d As FormOpenSave, ByVal ParamArray names() As String) As TreeNode
+        Dim node = d.TreeFiles.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "")
+        For Each part In CfgDir.Trim("/"c).Split("/"c).Concat(names)
+            node.Expand()
+            node = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = part)
+        Next
+        Return node
+    End Function
 
     ''' <summary>Every editable value (numbers by value, so "0" equals "0.0"), choice and tick inside a control.</summary>
     Private Shared Function Snapshot(ByVal root As Control) As String
@@ -252,11 +257,7 @@ Public Class ConfigTests
         Dialogs.ExpectWith(Function(f)
                                Dim d = TryCast(f, FormOpenSave)
                                If d Is Nothing Then Return False
-                               Dim node = d.TreeFiles.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "")
-                               For Each part In CfgDir.Trim("/"c).Split("/"c).Concat({"junk.cfg"})
-                                   node.Expand()
-                                   node = node.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = part)
-                               Next
+                               Dim node = CfgNode(d, "junk.cfg")
                                Dim folder = node.Parent
                                d.TreeFiles.SelectedNode = node
                                d.BT_NewDirectory.PerformClick()
