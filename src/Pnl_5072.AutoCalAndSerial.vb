@@ -5,7 +5,7 @@ Imports SWC5090.General
 Partial Public Class Pnl_5072
     Inherits System.Windows.Forms.UserControl
 
-#Region "INIT PART 2 - RESOLVED"
+#Region "INTEGRATION SPEED"
 
     Private Sub CB_Integration_Speed_A_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CB_Integration_Speed_A.SelectedIndexChanged
 
