@@ -42,7 +42,7 @@ Public Class CustomSensor_Panel
         'This sub write on  memory the custom sensor table
         '
 
-        Dim p, w, LbC, HbC, TminC, TmaxC, TstepC, Tmin, Tmax, Tstep As Integer
+        Dim p, w, LbC, HbC, LowWord, CellScale, HighWord, Tmin, Tmax, Tstep As Integer
 
         ' These CInt calls throw on empty or non-numeric text; the caller's check only guarantees
         ' that a step is selected.
@@ -96,7 +96,7 @@ Public Class CustomSensor_Panel
         '*****************************************************
         HbC = 0
         LbC = 0
-        TmaxC = 100
+        CellScale = 100
 
         If CB_Step.Text > 0 Then
             ' The bound is inclusive, giving span/step + 1 points; 0 to 100 °C at step 10 writes w
@@ -109,12 +109,12 @@ Public Class CustomSensor_Panel
                 D5072Info.ConfigInfo.CustomAddr.value = 2 * w + 4
                 ' Each cell is scaled by 100 before it is split, so 1234 becomes 123400; a cell
                 ' above 21474836 in magnitude overflows Integer and CInt throws.
-                TminC = lowPart(CInt((dgvCustomC.Rows(HbC).Cells(LbC).Value) * TmaxC))
+                LowWord = lowPart(CInt((dgvCustomC.Rows(HbC).Cells(LbC).Value) * CellScale))
                 ' A negative part is wrapped into the 0..65535 range the same way as Tmin.
-                If TminC < 0 Then
-                    TminC = 65536 + TminC
+                If LowWord < 0 Then
+                    LowWord = 65536 + LowWord
                 End If
-                D5072Info.ConfigInfo.CustomData.value = TminC
+                D5072Info.ConfigInfo.CustomData.value = LowWord
                 D5072Info.ConfigInfo.sEpWrite.value = &H5
                 D5072Info.ConfigInfo.CustomAddr.WriteToSerial()
                 D5072Info.ConfigInfo.CustomData.WriteToSerial()
@@ -123,11 +123,11 @@ Public Class CustomSensor_Panel
                 'Wrine HSB************************************
 
                 D5072Info.ConfigInfo.CustomAddr.value = 2 * w + 1 + 4
-                TstepC = highPart(CInt((dgvCustomC.Rows(HbC).Cells(LbC).Value) * TmaxC))
-                If TstepC < 0 Then
-                    TstepC = 65536 + TstepC
+                HighWord = highPart(CInt((dgvCustomC.Rows(HbC).Cells(LbC).Value) * CellScale))
+                If HighWord < 0 Then
+                    HighWord = 65536 + HighWord
                 End If
-                D5072Info.ConfigInfo.CustomData.value = TstepC
+                D5072Info.ConfigInfo.CustomData.value = HighWord
                 D5072Info.ConfigInfo.sEpWrite.value = &H5
                 D5072Info.ConfigInfo.CustomAddr.WriteToSerial()
                 D5072Info.ConfigInfo.CustomData.WriteToSerial()
@@ -346,28 +346,28 @@ Public Class CustomSensor_Panel
         End If
     End Sub
     Private Sub SelectedStep()
-        Dim Lbc, Hbc, TminCell, Reminder, HbCLast, LbcLast As Integer
+        Dim Lbc, Hbc, FirstFreeCol, Reminder, FirstFreeRow, LbcLast As Integer
 
         Hbc = 0
-        TminCell = 0
-        HbCLast = 0
+        FirstFreeCol = 0
+        FirstFreeRow = 0
         LbcLast = 0
         If IsNumber(txtTmax.Text) And IsNumber(txtTmin.Text) And IsNumber(CB_Step.Text) Then
 
-            HbCLast = Math.Floor(((CDbl(txtTmax.Text) - CDbl(txtTmin.Text)) / CB_Step.SelectedItem + 1) / 10)
-            ' For 0 to 100 at step 10: 11 points, HbCLast = 1 and TminCell = 1, so row 0 and cell
-            ' 0 of row 1 stay editable and every later cell is greyed, locked and emptied.
-            TminCell = (((CDbl(txtTmax.Text) - CDbl(txtTmin.Text)) / CB_Step.SelectedItem + 1) Mod 10)
+            FirstFreeRow = Math.Floor(((CDbl(txtTmax.Text) - CDbl(txtTmin.Text)) / CB_Step.SelectedItem + 1) / 10)
+            ' For 0 to 100 at step 10: 11 points, FirstFreeRow = 1 and FirstFreeCol = 1, so row 0
+            ' and cell 0 of row 1 stay editable and every later cell is greyed, locked and emptied.
+            FirstFreeCol = (((CDbl(txtTmax.Text) - CDbl(txtTmin.Text)) / CB_Step.SelectedItem + 1) Mod 10)
             CellsTowrite = (CDbl(txtTmax.Text) - CDbl(txtTmin.Text)) / CB_Step.SelectedItem + 1
             ' Walks all 150 cells built by LoadCustom.
             For w As Integer = 0 To 10 * 15 - 1
                 Hbc = Math.Truncate(w / 10)
                 Lbc = (w) Mod 10
-                If (Hbc = HbCLast) And (Lbc >= TminCell) Then
+                If (Hbc = FirstFreeRow) And (Lbc >= FirstFreeCol) Then
                     dgvCustomC.Rows(Hbc).Cells(Lbc).ReadOnly = True
                     dgvCustomC.Rows(Hbc).Cells(Lbc).Style.BackColor = Color.DimGray
                     dgvCustomC.Rows(Hbc).Cells(Lbc).Value = ""
-                ElseIf Hbc > HbCLast Then
+                ElseIf Hbc > FirstFreeRow Then
                     dgvCustomC.Rows(Hbc).Cells(Lbc).ReadOnly = True
                     dgvCustomC.Rows(Hbc).Cells(Lbc).Style.BackColor = Color.DimGray
                     dgvCustomC.Rows(Hbc).Cells(Lbc).Value = ""
@@ -400,7 +400,7 @@ Public Class CustomSensor_Panel
         If CB_Step.SelectedIndex = CurrentSelectedIndex Then SelectedStep()
     End Sub
     Private Sub ChangeTemperatureScale(ByVal Dgv As DataGridView, ByVal Tmin As Double, ByVal Tmax As Double, ByVal Tstep As Double, ByVal TempScale As String)
-        Dim gg, HbcMax, LbcMax, Lbc, Hbc As Integer
+        Dim gg, Col, LbcMax, Lbc, Hbc As Integer
 
         gg = ((Tmax - Tmin) / Tstep) Mod 10
         For Lbc = 0 To 9
@@ -410,9 +410,9 @@ Public Class CustomSensor_Panel
         ' Column k is labelled with the offset k * Tstep within a row, e.g. 0.0 to 45.0 at step 5;
         ' columns not reached by the point count stay blank.
         For Lbc = 0 To ((Tmax - Tmin) / Tstep)
-            HbcMax = Lbc Mod 10
-            Dgv.Columns.Item(HbcMax).HeaderText = ToStringFormat(HbcMax * Tstep, 1) & TempScale
-            Dgv.Columns.Item(HbcMax).SortMode = DataGridViewColumnSortMode.NotSortable
+            Col = Lbc Mod 10
+            Dgv.Columns.Item(Col).HeaderText = ToStringFormat(Col * Tstep, 1) & TempScale
+            Dgv.Columns.Item(Col).SortMode = DataGridViewColumnSortMode.NotSortable
         Next Lbc
 
         ' ceil(points / 10) rows get the header Tmin + row * 10 * Tstep; -50 to 50 at step 5 gives

@@ -12,15 +12,15 @@ Public Class D5293Vars
     ''' underline. Adds 4 to top so the next row starts below, e.g. 20 becomes 24.
     ''' </summary>
     Private Sub TextLinePrint(ByVal gr As Drawing.Graphics, ByVal font As Drawing.Font, ByVal label As String, ByVal text As String, ByRef top As Single)
-        Dim VertFormat As New Drawing.StringFormat
-        Dim Black3DPen As New Drawing.Pen(Drawing.Color.Black, 0.1)
-        VertFormat.Alignment = Drawing.StringAlignment.Near
-        gr.DrawLine(Black3DPen, 100, top, 100, top + 4)
-        gr.DrawLine(Black3DPen, 10, top + 4, 190, top + 4)
+        Dim sf As New Drawing.StringFormat
+        Dim penTick As New Drawing.Pen(Drawing.Color.Black, 0.1)
+        sf.Alignment = Drawing.StringAlignment.Near
+        gr.DrawLine(penTick, 100, top, 100, top + 4)
+        gr.DrawLine(penTick, 10, top + 4, 190, top + 4)
         gr.DrawString(label, font, Drawing.Brushes.Black, 20, top)
-        gr.DrawString(text, font, Drawing.Brushes.Black, 130, top, VertFormat)
-        VertFormat.Dispose()
-        Black3DPen.Dispose()
+        gr.DrawString(text, font, Drawing.Brushes.Black, 130, top, sf)
+        sf.Dispose()
+        penTick.Dispose()
         top += 4
     End Sub
 
@@ -28,21 +28,21 @@ Public Class D5293Vars
     ''' Same row layout as TextLinePrint, but the value is Active or Inactive, centred on x 150.
     ''' </summary>
     Private Sub FlagLinePrint(ByVal gr As Drawing.Graphics, ByVal font As Drawing.Font, ByVal label As String, ByVal flag As Boolean, ByRef top As Single)
-        Dim VertFormat As New Drawing.StringFormat
-        Dim Black3DPen As New Drawing.Pen(Drawing.Color.Black, 0.1)
+        Dim sf As New Drawing.StringFormat
+        Dim penTick As New Drawing.Pen(Drawing.Color.Black, 0.1)
         Dim text As String
-        VertFormat.Alignment = Drawing.StringAlignment.Center
-        gr.DrawLine(Black3DPen, 100, top, 100, top + 4)
-        gr.DrawLine(Black3DPen, 10, top + 4, 190, top + 4)
+        sf.Alignment = Drawing.StringAlignment.Center
+        gr.DrawLine(penTick, 100, top, 100, top + 4)
+        gr.DrawLine(penTick, 10, top + 4, 190, top + 4)
         gr.DrawString(label, font, Drawing.Brushes.Black, 20, top)
         If flag Then
             text = "Active"
         Else
             text = "Inactive"
         End If
-        gr.DrawString(text, font, Drawing.Brushes.Black, 150, top, VertFormat)
-        VertFormat.Dispose()
-        Black3DPen.Dispose()
+        gr.DrawString(text, font, Drawing.Brushes.Black, 150, top, sf)
+        sf.Dispose()
+        penTick.Dispose()
         top += 4
     End Sub
 

@@ -14,7 +14,7 @@ Module DownloadUpdates
 
     Const remoteUri As String = "http://updates.example/download/sw/"
     Const fileName As String = "SWC5090.exe"
-    Const fileName2 As String = "New_SWC5090.exe"
+    Const downloadedFileName As String = "New_SWC5090.exe"
 
 
     Friend Function CheckVersion() As Int32
@@ -60,7 +60,7 @@ Module DownloadUpdates
 
         Try
             Dim myWebClient As New WebClient()
-            Dim myStringWebResource As Net.IWebProxy = myWebClient.Proxy
+            Dim proxy As Net.IWebProxy = myWebClient.Proxy
             ' Handle the DownloadFileCompleted Event.
             AddHandler myWebClient.DownloadFileCompleted, AddressOf DownloadFileCallback
 
@@ -71,7 +71,7 @@ Module DownloadUpdates
             FormUpdates.TX_Download.Text = "Connecting Server...please wait..."
             FormMain.StatusProgress.Value = 0
             FormUpdates.TX_Download.Text = "DownLoading Updates..."
-            myWebClient.DownloadFileAsync(uri, fileName2)
+            myWebClient.DownloadFileAsync(uri, downloadedFileName)
 
         Catch ex As Exception
             General.MsgError(ex.Message)
@@ -117,7 +117,7 @@ Module DownloadUpdates
         End If
 
         If (UpdateDone = UpdateDoneTypes.UpdateDone) Then
-            Process.Start(fileName2)
+            Process.Start(downloadedFileName)
             Return True
         End If
         Return False

@@ -21,14 +21,14 @@ Module FileIO
     ''' </summary>
     Public Function IniFileRead() As Boolean
         Dim iniReader As BinaryReader = Nothing
-        Dim Tmpstring As String
+        Dim revision As String
         Dim ex As Exception
         Try
             iniReader = New BinaryReader(File.Open(IniFilePath, FileMode.Open))
-            Tmpstring = iniReader.ReadString()
+            revision = iniReader.ReadString()
             ' A mismatched revision rewrites the file from the current in-memory values and skips
             ' loading the old fields.
-            If Tmpstring <> IniRevision Then
+            If revision <> IniRevision Then
                 MsgError("SWC5090.ini Revision does not match!" & vbCrLf & "ini file will be rewritten!")
                 iniReader.Close()
                 IniFileWrite()

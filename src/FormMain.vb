@@ -949,10 +949,10 @@ Public Class FormMain
     ''' <remarks></remarks>
     Private Sub MN_FileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN_FileOpen.Click
 
-        Dim ModuleFileName As String
-        ModuleFileName = ConfigFileOpenDialog()
+        Dim fileName As String
+        fileName = ConfigFileOpenDialog()
 
-        If ModuleFileName = "" Then
+        If fileName = "" Then
             Exit Sub
         End If
 
@@ -970,7 +970,7 @@ Public Class FormMain
         Star = False
 
         ' A failed read redraws the current model's layout with its existing values.
-        If Not ConfigFileRead(ModuleFileName) Then
+        If Not ConfigFileRead(fileName) Then
             MainPanelSetup()
             Exit Sub
         End If
@@ -1151,10 +1151,10 @@ Public Class FormMain
     ''' <remarks></remarks>
     Private Sub ModuleIdentify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MN_ModuleIdentify.Click
 
-        Dim FormIdentify As FormIdentify
-        FormIdentify = New FormIdentify()
-        FormIdentify.ShowDialog()
-        FormIdentify.Dispose()
+        Dim frmIdentify As FormIdentify
+        frmIdentify = New FormIdentify()
+        frmIdentify.ShowDialog()
+        frmIdentify.Dispose()
 
     End Sub
 
@@ -1238,10 +1238,10 @@ Public Class FormMain
     End Sub
 
     Private Sub About(ByVal sender As Object, ByVal e As EventArgs) Handles MN_HelpAbout.Click
-        Dim FormAbout As FormAbout
-        FormAbout = New FormAbout()
-        FormAbout.ShowDialog()
-        FormAbout.Dispose()
+        Dim frmAbout As FormAbout
+        frmAbout = New FormAbout()
+        frmAbout.ShowDialog()
+        frmAbout.Dispose()
     End Sub
 
 #End Region
@@ -1834,29 +1834,29 @@ Public Class FormMain
     ''' <summary>
     ''' Reads the Text's suitable color for Fault Info Group Box
     ''' </summary>
-    ''' <param name="vr">Variable of type VarInt16</param>
+    ''' <param name="faultStatus">Variable of type VarInt16</param>
     ''' <param name="mask">Mask</param>
-    ''' <param name="str">String input</param>
+    ''' <param name="faultName">String input</param>
     ''' <returns>A Color type value</returns>
     ''' <remarks></remarks>
-    Friend Function GetControlColor(ByVal vr As VarInt16, ByVal mask As Integer, ByVal str As String) As Object
+    Friend Function GetControlColor(ByVal faultStatus As VarInt16, ByVal mask As Integer, ByVal faultName As String) As Object
 
         ' CShort throws OverflowException for a mask above 32767 or below -32768. Only the four
         ' listed labels update ArrFaults slots 0 to 3; any other label only picks the colour.
-        If vr.ToBooleanFlag(CShort(mask)) Then
+        If faultStatus.ToBooleanFlag(CShort(mask)) Then
             'Setting fault arrays
-            If (str = "Supply Voltage") Then
+            If (faultName = "Supply Voltage") Then
                 ' Slot 0 holds the supply voltage fault, 1 load current, 2 load off resistance and
                 ' 3 isolation resistance. A set flag writes 1 and a clear flag writes 0.
                 Main_Pnl_5293.ArrFaults(0) = 1
             End If
-            If (str = "Load Current") Then
+            If (faultName = "Load Current") Then
                 Main_Pnl_5293.ArrFaults(1) = 1
             End If
-            If str = "Load Off Resistance" Then
+            If faultName = "Load Off Resistance" Then
                 Main_Pnl_5293.ArrFaults(2) = 1
             End If
-            If str = "Isolation Resistance" Then
+            If faultName = "Isolation Resistance" Then
                 Main_Pnl_5293.ArrFaults(3) = 1
             End If
             ' The return type is Object, so the Color comes back boxed. Red marks a set fault bit
@@ -1864,16 +1864,16 @@ Public Class FormMain
             Return (Color.Red)
         Else
             'Setting fault arrays
-            If (str = "Supply Voltage") Then
+            If (faultName = "Supply Voltage") Then
                 Main_Pnl_5293.ArrFaults(0) = 0
             End If
-            If str = "Load Current" Then
+            If faultName = "Load Current" Then
                 Main_Pnl_5293.ArrFaults(1) = 0
             End If
-            If str = "Load Off Resistance" Then
+            If faultName = "Load Off Resistance" Then
                 Main_Pnl_5293.ArrFaults(2) = 0
             End If
-            If str = "Isolation Resistance" Then
+            If faultName = "Isolation Resistance" Then
                 Main_Pnl_5293.ArrFaults(3) = 0
             End If
             Return (Color.White)

@@ -27,7 +27,7 @@ Public Class FormModbus
     '= TEXTPANELS VALIDATION ========================================================
 
     Private Function AddressCheckValid() As Boolean
-        Dim m_Value As Double
+        Dim addressValue As Double
         '
         Dim TempDecimalSeparator As Char
         '
@@ -46,9 +46,9 @@ Public Class FormModbus
         If Not General.IsNumber(TX_Address.Text) Then Return False
         If InStr(TX_Address.Text, TempDecimalSeparator) > 0 Then Return False
         '
-        m_Value = TX_Address.Text
-        If Int(m_Value) <> m_Value Then Return False
-        If m_Value < 1 Or m_Value > 247 Then Return False
+        addressValue = TX_Address.Text
+        If Int(addressValue) <> addressValue Then Return False
+        If addressValue < 1 Or addressValue > 247 Then Return False
         '
         Return True
     End Function

@@ -78,7 +78,7 @@ Public Class FormOpenSave
 
         Dim dirinf As DirectoryInfo
         Dim dinode As TreeNode
-        Dim finode As FileInfo
+        Dim foundFile As FileInfo
         Dim fileinf As FileInfo
         Dim filenode As TreeNode
         ' If the folder cannot be read or the drive is not ready, the node keeps only the children
@@ -100,10 +100,10 @@ Public Class FormOpenSave
                 dirnode.Nodes.Add(dinode)
             Next
             fileinf = New FileInfo(dirnode.FullPath)
-            For Each finode In dynadir.GetFiles("*." & _Extension)
+            For Each foundFile In dynadir.GetFiles("*." & _Extension)
                 filenode = New TreeNode
-                filenode.Text = finode.Name
-                filenode.Name = "B" & finode.Name
+                filenode.Text = foundFile.Name
+                filenode.Name = "B" & foundFile.Name
                 filenode.ImageIndex = 2
                 filenode.SelectedImageIndex = 2
                 filenode.Tag = NodeFile
@@ -241,14 +241,14 @@ Public Class FormOpenSave
     '* Process     : close the form
     '********************************************************************************
     Private Sub FormReturnSave()
-        Dim dirres As String
+        Dim filePath As String
         TX_File.Text = Trim(TX_File.Text)
         If TX_File.Text = "" Then
             General.MsgError("Name of File is empty!")
             Return
         End If
-        Dim bipunto As String = "\/:*?""<>|"
-        For Each thischar In bipunto
+        Dim invalidChars As String = "\/:*?""<>|"
+        For Each thischar In invalidChars
             If InStr(TX_File.Text, CStr(thischar)) > 0 Then
                 General.MsgError("File name contains invalid characters")
                 ' The text is cleared and the dialog stays open.
@@ -256,25 +256,25 @@ Public Class FormOpenSave
                 Return
             End If
         Next
-        dirres = LB_Dir.Text & "\" & Me.TX_File.Text
+        filePath = LB_Dir.Text & "\" & Me.TX_File.Text
         ' The extension is appended unless the last dot-part already equals _Extension. With
         ' "res": "data" gives "data.res" and "data.txt" gives "data.txt.res".
-        Dim partstr() As String = Split(dirres, ".")
+        Dim partstr() As String = Split(filePath, ".")
         If partstr.Length = 1 Then
-            dirres = dirres & "." & _Extension
+            filePath = filePath & "." & _Extension
         Else
             If partstr(partstr.Length - 1) <> _Extension Then
-                dirres = dirres & "." & _Extension
+                filePath = filePath & "." & _Extension
             End If
         End If
-        If File.Exists(dirres) Then
+        If File.Exists(filePath) Then
             ' Answering No returns and leaves the dialog open.
-            If Not (General.MsgYesNo("File: " & dirres & " already exists: overwrite it?")) Then
+            If Not (General.MsgYesNo("File: " & filePath & " already exists: overwrite it?")) Then
                 Return
             End If
         End If
 
-        __FileName = dirres
+        __FileName = filePath
         ' Stores the name as typed, without the directory or any added extension.
         General.SelectedFileName = Me.TX_File.Text
         General.SelectedDir = LB_Dir.Text

@@ -239,7 +239,7 @@ Public Module General
     ''' Min or Max. Both cases return False. Passing MsgSwitch True suppresses the message box.
     ''' </summary>
     Public Function Txt_Box_Parser(ByRef str As String, ByVal Min As Double, ByVal Max As Double, ByVal Def As Double, ByVal MsgSwitch As Boolean) As Boolean
-        Dim _ctmp As Double
+        Dim parsed As Double
 
         If IsNumber(str) = False Then
             If MsgSwitch = False Then
@@ -256,12 +256,12 @@ Public Module General
 
         Double.Parse(str, New System.Globalization.CultureInfo("en-US"))
 
-        _ctmp = Double.Parse(str, New System.Globalization.CultureInfo("en-US"))
+        parsed = Double.Parse(str, New System.Globalization.CultureInfo("en-US"))
 
         ' Example with Min 0 and Max 500: "600" is rewritten to "500" and False is returned.
-        If _ctmp < Min Or _ctmp > Max Then
-            If _ctmp < Min Then str = CStr(Min)
-            If _ctmp > Max Then str = CStr(Max)
+        If parsed < Min Or parsed > Max Then
+            If parsed < Min Then str = CStr(Min)
+            If parsed > Max Then str = CStr(Max)
             If MsgSwitch = False Then
                 MsgBox("Value out of range.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Wrong value")
             End If

@@ -60,7 +60,7 @@ Public Class IdentifyPanel
 
 
     Private Sub BT_Ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_Ok.Click
-        Dim str As String
+        Dim cfgPath As String
 
 
 
@@ -95,18 +95,18 @@ Public Class IdentifyPanel
             Exit Sub
         End If
 
-        str = ""
+        cfgPath = ""
 
-        ' str stays empty if the selected text matches no model.
+        ' cfgPath stays empty if the selected text matches no model.
         If CB_InstrumentCode.Text = "D5072S" Then
-            str = (Application.StartupPath) & "\defaults" + "\D5072S.cfg"
+            cfgPath = (Application.StartupPath) & "\defaults" + "\D5072S.cfg"
         ElseIf CB_InstrumentCode.Text = "D5072D" Then
-            str = (Application.StartupPath) & "\defaults" + "\D5072D.cfg"
+            cfgPath = (Application.StartupPath) & "\defaults" + "\D5072D.cfg"
         ElseIf CB_InstrumentCode.Text = "D5273S" Then
-            str = (Application.StartupPath) & "\defaults" + "\D5273S.cfg"
+            cfgPath = (Application.StartupPath) & "\defaults" + "\D5273S.cfg"
         End If
 
-        If Not FileIO.ConfigFileRead(str) Then
+        If Not FileIO.ConfigFileRead(cfgPath) Then
             General.MsgError("")
             Exit Sub
         End If

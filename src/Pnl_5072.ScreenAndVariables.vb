@@ -20,12 +20,12 @@ Partial Public Class Pnl_5072
     ''' </summary>
     Friend Function UnderRange_Output1_Check() As Boolean
 
-        Dim High_first_value As Double = Double.Parse(txt_Output1_High.Text, New CultureInfo("en-US"))
-        Dim low_second_value As Double = Double.Parse(txt_Output1_Low.Text, New CultureInfo("en-US"))
+        Dim HighValue As Double = Double.Parse(txt_Output1_High.Text, New CultureInfo("en-US"))
+        Dim LowValue As Double = Double.Parse(txt_Output1_Low.Text, New CultureInfo("en-US"))
 
         ' Not above the smaller of Low and High, so the check holds whichever way the output
         ' scale runs. Example: with Low 4 and High 20, 3.8 and 4 pass and 4.2 fails.
-        If Double.Parse(txt_UnderRange1.Text, New CultureInfo("en-US")) <= Math.Min(High_first_value, low_second_value) Then
+        If Double.Parse(txt_UnderRange1.Text, New CultureInfo("en-US")) <= Math.Min(HighValue, LowValue) Then
             Return True
         Else
             MsgBox("Under Range must be lower than UpScale and DownScale Values. " & vbCrLf & _
@@ -40,10 +40,10 @@ Partial Public Class Pnl_5072
     ''' </summary>
     Friend Function UnderRange_Output2_Check() As Boolean
 
-        Dim High_first_value As Double = Double.Parse(txt_Output2_High.Text, New CultureInfo("en-US"))
-        Dim low_second_value As Double = Double.Parse(txt_Output2_Low.Text, New CultureInfo("en-US"))
+        Dim HighValue As Double = Double.Parse(txt_Output2_High.Text, New CultureInfo("en-US"))
+        Dim LowValue As Double = Double.Parse(txt_Output2_Low.Text, New CultureInfo("en-US"))
 
-        If Double.Parse(txt_UnderRange2.Text, New CultureInfo("en-US")) <= Math.Min(High_first_value, low_second_value) Then
+        If Double.Parse(txt_UnderRange2.Text, New CultureInfo("en-US")) <= Math.Min(HighValue, LowValue) Then
             Return True
         Else
             MsgBox("Under Range must be lower than UpScale and DownScale Values. " & vbCrLf & _
@@ -55,12 +55,12 @@ Partial Public Class Pnl_5072
 
     Friend Function OverRange_Output1_Check() As Boolean
 
-        Dim High_first_value As Double = Double.Parse(txt_Output1_High.Text, New CultureInfo("en-US"))
-        Dim low_second_value As Double = Double.Parse(txt_Output1_Low.Text, New CultureInfo("en-US"))
+        Dim HighValue As Double = Double.Parse(txt_Output1_High.Text, New CultureInfo("en-US"))
+        Dim LowValue As Double = Double.Parse(txt_Output1_Low.Text, New CultureInfo("en-US"))
 
         ' Strictly greater than the larger of Low and High. Example: with Low 4 and High 20, 20.5
         ' passes and 20 fails.
-        If Double.Parse(txt_OverRange1.Text, New CultureInfo("en-US")) > Math.Max(High_first_value, low_second_value) Then
+        If Double.Parse(txt_OverRange1.Text, New CultureInfo("en-US")) > Math.Max(HighValue, LowValue) Then
             Return True
         Else
             MsgBox("Over Range must be greater than UpScale and DownScale Values. " & vbCrLf & _
@@ -75,10 +75,10 @@ Partial Public Class Pnl_5072
     ''' </summary>
     Friend Function OverRange_Output2_Check() As Boolean
 
-        Dim High_first_value As Double = Double.Parse(txt_Output2_High.Text, New CultureInfo("en-US"))
-        Dim low_second_value As Double = Double.Parse(txt_Output2_Low.Text, New CultureInfo("en-US"))
+        Dim HighValue As Double = Double.Parse(txt_Output2_High.Text, New CultureInfo("en-US"))
+        Dim LowValue As Double = Double.Parse(txt_Output2_Low.Text, New CultureInfo("en-US"))
 
-        If Double.Parse(txt_OverRange2.Text, New CultureInfo("en-US")) > Math.Max(High_first_value, low_second_value) Then
+        If Double.Parse(txt_OverRange2.Text, New CultureInfo("en-US")) > Math.Max(HighValue, LowValue) Then
             Return True
         Else
             MsgBox("Over Range must be greater than UpScale and DownScale Values. " & vbCrLf & _

@@ -26,26 +26,26 @@ Handles Document.BeginPrint
 Handles Document.PrintPage
         Dim sf As New StringFormat
         Dim ModelCode As String = ""
-        Dim BoardList As Integer = 0
+        Dim PageCount As Integer = 0
 
-        ' Any other instcode leaves ModelCode empty and BoardList 0.
+        ' Any other instcode leaves ModelCode empty and PageCount 0.
         Select Case ModuleInfo.instcode.value
 
             Case 1
                 ModelCode = "Model: D5293S"
-                BoardList = 1
+                PageCount = 1
             Case 2
                 ModelCode = "Model: D5294S"
-                BoardList = 1
+                PageCount = 1
             Case 3
                 ModelCode = "Model: D5072S"
-                BoardList = 2
+                PageCount = 2
             Case 4
                 ModelCode = "Model: D5072D"
-                BoardList = 2
+                PageCount = 2
             Case 5
                 ModelCode = "Model: D5273S"
-                BoardList = 2
+                PageCount = 2
         End Select
 
         Dim s As String = Now.Year.ToString + " "
@@ -71,7 +71,7 @@ Handles Document.PrintPage
         e.Graphics.DrawString("Date: " + d, PrintFonts(3), Brushes.Black, 150, 40)
 
         'Print Notes/Configured for only single page
-        If CfgReport = BoardList - 1 Then
+        If CfgReport = PageCount - 1 Then
             e.Graphics.DrawLine(p, 10, 220, 190, 220) ' Line Notes
             e.Graphics.DrawLine(p, 10, 245, 190, 245) 'RigaVertAlto
             e.Graphics.DrawLine(p, 10, 255, 190, 255) 'RigaVertBasso
@@ -89,8 +89,8 @@ Handles Document.PrintPage
 
         End If
 
-        ' Example: CfgReport 0 with BoardList 2 prints "Page 1 of 2".
-        e.Graphics.DrawString("Page " + (CfgReport + 1).ToString + " of " + BoardList.ToString, _
+        ' Example: CfgReport 0 with PageCount 2 prints "Page 1 of 2".
+        e.Graphics.DrawString("Page " + (CfgReport + 1).ToString + " of " + PageCount.ToString, _
         PrintFonts(3), Brushes.Black, 90, 278)
 
         Select Case ModuleInfo.instcode.value
