@@ -73,7 +73,7 @@ Module FileIO
             iniWriter.Write(EulaAccepted)
             ' The temperature scale is kept only for models above index 2. Other models store the
             ' default, Celsius (1); 0 would start the next session in Fahrenheit.
-            If D5000ModelIndex > 2 Then
+            If D5000ModelIndex > D5000Model.d5050 Then
                 iniWriter.Write(TemperatureScaleSelected)
             Else
                 iniWriter.Write(1)
@@ -198,7 +198,7 @@ Module FileIO
         Dim ex As Exception
         ' Indexes above 2 get the sensor-channel header. The rest get the load/isolation
         ' measurement header.
-        If D5000ModelIndex > 2 Then
+        If D5000ModelIndex > D5000Model.d5050 Then
 
             Try
                 If FormMain.Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "Voltage" Then
@@ -213,10 +213,10 @@ Module FileIO
                 ElseIf (FormMain.Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD" Or FormMain.Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "TC") Then
                     ' 0 selects °F and 1 selects °C. Any other value leaves the previous unit text
                     ' in place.
-                    If TemperatureScaleSelected = 0 Then
+                    If TemperatureScaleSelected = TTemperatureScale.Fahrenheit Then
                         FormMain.Main_Pnl_5072.lbl_Sensor_Temperature_A.Text = "Sensor Temperature (°F)"
                         FormMain.Main_Pnl_5072.DataGridUnitCh1 = "Sensor Temperature (°F)"
-                    ElseIf TemperatureScaleSelected = 1 Then
+                    ElseIf TemperatureScaleSelected = TTemperatureScale.Celsius Then
                         FormMain.Main_Pnl_5072.lbl_Sensor_Temperature_A.Text = "Sensor Temperature (°C)"
                         FormMain.Main_Pnl_5072.DataGridUnitCh1 = "Sensor Temperature (°C)"
                     End If
@@ -235,10 +235,10 @@ Module FileIO
                     FormMain.Main_Pnl_5072.DataGridUnitCh2 = "Ratio (%)"
 
                 ElseIf (FormMain.Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "RTD" Or FormMain.Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "TC") Then
-                    If TemperatureScaleSelected = 0 Then
+                    If TemperatureScaleSelected = TTemperatureScale.Fahrenheit Then
                         FormMain.Main_Pnl_5072.lbl_Sensor_Temperature_B.Text = "Sensor Temperature (°F)"
                         FormMain.Main_Pnl_5072.DataGridUnitCh2 = "Sensor Temperature (°F)"
-                    ElseIf TemperatureScaleSelected = 1 Then
+                    ElseIf TemperatureScaleSelected = TTemperatureScale.Celsius Then
                         FormMain.Main_Pnl_5072.lbl_Sensor_Temperature_B.Text = "Sensor Temperature (°C)"
                         FormMain.Main_Pnl_5072.DataGridUnitCh2 = "Sensor Temperature (°C)"
 

@@ -636,7 +636,7 @@ Public Class FormMain
         ' 32.0 °F equals 0.0 °C, so a reset temperature field shows the same point in either scale
         ' as the 0.0 of the other branch. Only RTD and TC inputs are temperatures; other sensor
         ' connections always reset to 0.0.
-        If TemperatureScaleSelected = 0 And (Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD" Or Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "TC") Then
+        If TemperatureScaleSelected = TTemperatureScale.Fahrenheit And (Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD" Or Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "TC") Then
             Main_Pnl_5072.Txt_Input_Low_Out1.Text = "32.0"
             Main_Pnl_5072.Txt_Input_High_Out1.Text = "32.0"
             Main_Pnl_5072.txt_Cold_Junction_Temperature_A.Text = "32.0"
@@ -648,7 +648,7 @@ Public Class FormMain
             Main_Pnl_5072.txt_Cold_Junction_Temperature_Measured_A.Text = "0.0"
         End If
 
-        If TemperatureScaleSelected = 0 And (Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "RTD" Or Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "TC") Then
+        If TemperatureScaleSelected = TTemperatureScale.Fahrenheit And (Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "RTD" Or Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "TC") Then
             Main_Pnl_5072.Txt_Input_Low_Out2.Text = "32.0"
             Main_Pnl_5072.Txt_Input_High_Out2.Text = "32.0"
             Main_Pnl_5072.txt_Cold_Junction_Temperature_B.Text = "32.0"
@@ -661,7 +661,7 @@ Public Class FormMain
         End If
         If D5000ModelIndex = 5 Then
             ' On index 5 the alarm 1 fields follow sensor A whatever alarm 1 is wired to.
-            If TemperatureScaleSelected = 0 And Main_Pnl_5072.CB_Alr1_Output1_Functions.Text = "Input 2" Then
+            If TemperatureScaleSelected = TTemperatureScale.Fahrenheit And Main_Pnl_5072.CB_Alr1_Output1_Functions.Text = "Input 2" Then
                 If Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD" Or Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "TC" Then
                     Main_Pnl_5072.txt_LowThr_1.Text = "32.0"
                     Main_Pnl_5072.txt_HighThr_1.Text = "32.0"
@@ -673,7 +673,7 @@ Public Class FormMain
                     Main_Pnl_5072.txt_LowHyst_1.Text = "0.0"
                     Main_Pnl_5072.txt_HighHyst_1.Text = "0.0"
                 End If
-            ElseIf TemperatureScaleSelected = 0 And Not Main_Pnl_5072.CB_Alr1_Output1_Functions.Text = "Input 2" Then
+            ElseIf TemperatureScaleSelected = TTemperatureScale.Fahrenheit And Not Main_Pnl_5072.CB_Alr1_Output1_Functions.Text = "Input 2" Then
                 If Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD" Or Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "TC" Then
                     Main_Pnl_5072.txt_LowThr_1.Text = "32.0"
                     Main_Pnl_5072.txt_HighThr_1.Text = "32.0"
@@ -687,7 +687,7 @@ Public Class FormMain
                 End If
             End If
         End If
-        If TemperatureScaleSelected = 0 And Main_Pnl_5072.CB_Alr2_Output2_Functions.Text = "Input 2" Then
+        If TemperatureScaleSelected = TTemperatureScale.Fahrenheit And Main_Pnl_5072.CB_Alr2_Output2_Functions.Text = "Input 2" Then
             If Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "RTD" Or Main_Pnl_5072.CB_Sensor_Connection_B_1.Text = "TC" Then
                 Main_Pnl_5072.txt_LowThr_2.Text = "32.0"
                 Main_Pnl_5072.txt_HighThr_2.Text = "32.0"
@@ -699,7 +699,7 @@ Public Class FormMain
                 Main_Pnl_5072.txt_LowHyst_2.Text = "0.0"
                 Main_Pnl_5072.txt_HighHyst_2.Text = "0.0"
             End If
-        ElseIf TemperatureScaleSelected = 0 And Not Main_Pnl_5072.CB_Alr2_Output2_Functions.Text = "Input 2" Then
+        ElseIf TemperatureScaleSelected = TTemperatureScale.Fahrenheit And Not Main_Pnl_5072.CB_Alr2_Output2_Functions.Text = "Input 2" Then
             If Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "RTD" Or Main_Pnl_5072.CB_Sensor_Connection_A_1.Text = "TC" Then
                 Main_Pnl_5072.txt_LowThr_2.Text = "32.0"
                 Main_Pnl_5072.txt_HighThr_2.Text = "32.0"
@@ -715,7 +715,7 @@ Public Class FormMain
 
         ' On the Celsius scale every field is forced back to 0.0, overriding the 32.0 values set
         ' above.
-        If TemperatureScaleSelected = 1 Then
+        If TemperatureScaleSelected = TTemperatureScale.Celsius Then
             Main_Pnl_5072.Txt_Input_Low_Out1.Text = "0.0"
             Main_Pnl_5072.Txt_Input_High_Out1.Text = "0.0"
             Main_Pnl_5072.Txt_Input_Low_Out2.Text = "0.0"
@@ -2017,11 +2017,11 @@ Public Class FormMain
 
         ' Scale 0 shows °F labels and enables only the Celsius item as the way back. Scale 1 does
         ' the opposite. Any other value changes nothing.
-        If TemperatureScaleSelected = 0 Then
+        If TemperatureScaleSelected = TTemperatureScale.Fahrenheit Then
             CelsiusToolStripMenuItem.Enabled = True
             FahrenheitToolStripMenuItem.Enabled = False
             UpdateLabelUnitF()
-        ElseIf TemperatureScaleSelected = 1 Then
+        ElseIf TemperatureScaleSelected = TTemperatureScale.Celsius Then
             FahrenheitToolStripMenuItem.Enabled = True
             CelsiusToolStripMenuItem.Enabled = False
             UpdateLabelUnitC()
@@ -2248,7 +2248,7 @@ Public Class FormMain
         Main_Pnl_5072.VarsFromScreen_Input2()
         ' 0 is the Fahrenheit scale. TemperatureScale and TextBoxesInizialization treat 0 as °F
         ' and 1 as °C.
-        TemperatureScaleSelected = 0
+        TemperatureScaleSelected = TTemperatureScale.Fahrenheit
         CelsiusToolStripMenuItem.Enabled = True
         FahrenheitToolStripMenuItem.Enabled = False
         FahrenheitScale()
@@ -2261,7 +2261,7 @@ Public Class FormMain
         ' taken in the scale they were typed in.
         Main_Pnl_5072.VarsFromScreen_Input1()
         Main_Pnl_5072.VarsFromScreen_Input2()
-        TemperatureScaleSelected = 1
+        TemperatureScaleSelected = TTemperatureScale.Celsius
         FahrenheitToolStripMenuItem.Enabled = True
         CelsiusToolStripMenuItem.Enabled = False
         CelsiusScale()

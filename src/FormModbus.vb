@@ -4,7 +4,7 @@ Public Class FormModbus
 
     Private Sub FormModbus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         'TermRes changes to configuration
-        If General.D5000ModelIndex > 2 Then
+        If General.D5000ModelIndex > D5000Model.d5050 Then
             CB_Termination_Resistance.Visible = True
             CB_BigLittleEndian.Visible = True
             lbl_Endianness.Visible = True
@@ -68,7 +68,7 @@ Public Class FormModbus
         ' alone.
         General.ModbusInfo.format.value = CB_Format.SelectedIndex
 
-        If General.D5000ModelIndex > 2 Then
+        If General.D5000ModelIndex > D5000Model.d5050 Then
             If CB_Termination_Resistance.SelectedIndex = 0 Then
                 General.ModbusInfo.format.value += &H0
             Else

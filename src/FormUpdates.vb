@@ -38,7 +38,7 @@ Public Class FormUpdates
     End Sub
 
     Private Sub OnTimer2(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        If (UpdateDone > 0) Then
+        If (UpdateDone > UpdateDoneTypes.UpdateNone) Then
             DialogResult = Windows.Forms.DialogResult.Yes
             Close()
         End If

@@ -48,7 +48,7 @@ Public Module General
     ''' <summary>
     ''' Tmin and Tmax treat 1 as Celsius; any other value gives Fahrenheit.
     ''' </summary>
-    Public TemperatureScaleSelected As Integer = 1
+    Public TemperatureScaleSelected As Integer = TTemperatureScale.Celsius
     ' SelectedPwd = 0 (setting value); SelectedPwd = 1 (service value); SelectedPwd = 2 (manufacturer value)
     Public SelectedPwd As Integer = 0
     'variabili necessarie all'implementazione/loggica del software
@@ -156,12 +156,12 @@ Public Module General
         ''' becomes -2000, then -3280, then -328 F. CInt rounds halves to even.
         ''' </summary>
         Public Function Tmin() As Integer
-            If TemperatureScaleSelected = 1 Then Return CInt(TminC)
+            If TemperatureScaleSelected = TTemperatureScale.Celsius Then Return CInt(TminC)
             Return CInt(CelsiusToFahrenheit((TminC * 10)) / 10)
         End Function
 
         Public Function Tmax() As Integer
-            If TemperatureScaleSelected = 1 Then Return CInt(TmaxC)
+            If TemperatureScaleSelected = TTemperatureScale.Celsius Then Return CInt(TmaxC)
             Return CInt(CelsiusToFahrenheit((TmaxC * 10)) / 10)
         End Function
     End Structure

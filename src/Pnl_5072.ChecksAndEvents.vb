@@ -268,7 +268,7 @@ Partial Public Class Pnl_5072
         If CB_Alr2_Output2_Functions.Text = "Input 2"
             If CB_Sensor_Connection_B_1.Text = "TC" or CB_Sensor_Connection_B_1.Text = "RTD" then
                 ' A value of 0 selects °F, and any other value selects °C.
-                If General.TemperatureScaleSelected = 0
+                If General.TemperatureScaleSelected = TTemperatureScale.Fahrenheit
                     lbl_Low_Hyst2.Text = "Low Hysteresis (°F)"
                     lbl_High_Hyst2.Text = "High Hysteresis (°F)"
                     lbl_Low_Thr2.Text = "Low Set (°F)"
@@ -305,7 +305,7 @@ Partial Public Class Pnl_5072
             End if
         Else
             If CB_Sensor_Connection_A_1.Text = "TC" or CB_Sensor_Connection_A_1.Text = "RTD" then
-                If General.TemperatureScaleSelected = 0
+                If General.TemperatureScaleSelected = TTemperatureScale.Fahrenheit
                     lbl_Low_Hyst2.Text = "Low Hysteresis (°F)"
                     lbl_High_Hyst2.Text = "High Hysteresis (°F)"
                     lbl_Low_Thr2.Text = "Low Set (°F)"

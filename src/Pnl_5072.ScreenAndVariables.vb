@@ -109,7 +109,7 @@ Partial Public Class Pnl_5072
         ' The TC B test must stay ahead of the general TC branch. A TC B sensor also has
         ' connection "TC" and would otherwise get the smaller 36 or 20 minimum.
         If CB_Sensor_Connection_A_1.Text = "TC" And CB_Sensor_Type_A.Text = "TC B" Then
-            If General.TemperatureScaleSelected = 0 Then
+            If General.TemperatureScaleSelected = TTemperatureScale.Fahrenheit Then
                 Temperature_MigSPan = 180 'as per CCy10T & CCy20T
             Else
                 Temperature_MigSPan = 100 'as per CCy10T & CCy20T
@@ -128,7 +128,7 @@ Partial Public Class Pnl_5072
 
                 ' RTD and the other TC types need 36 on scale 0 and 20 otherwise. That is the same
                 ' 1.8 ratio as 180 to 100 for TC B.
-                If General.TemperatureScaleSelected = 0 Then
+                If General.TemperatureScaleSelected = TTemperatureScale.Fahrenheit Then
                     Temperature_MigSPan = 36 'as per CCy10T & CCy20T
                 Else
                     Temperature_MigSPan = 20 'as per CCy10T & CCy20T
@@ -196,7 +196,7 @@ Partial Public Class Pnl_5072
         ' Same rules as MinSpan_Check_Input1, applied to the channel B controls and the input 2
         ' values.
         If CB_Sensor_Connection_B_1.Text = "TC" And Cb_Sensor_Type_B.Text = "TC B" Then
-            If General.TemperatureScaleSelected = 0 Then
+            If General.TemperatureScaleSelected = TTemperatureScale.Fahrenheit Then
                 Temperature_MigSpan = 180 'as per CCy10T & CCy20T
             Else
                 Temperature_MigSpan = 100 'as per CCy10T & CCy20T
@@ -210,7 +210,7 @@ Partial Public Class Pnl_5072
         Else
             If CB_Sensor_Connection_B_1.Text = "RTD" Or CB_Sensor_Connection_B_1.Text = "TC" Then
 
-                If General.TemperatureScaleSelected = 0 Then
+                If General.TemperatureScaleSelected = TTemperatureScale.Fahrenheit Then
                     Temperature_MigSpan = 36 'as per CCy10T & CCy20T
                 Else
                     Temperature_MigSpan = 20 'as per CCy10T & CCy20T
@@ -706,7 +706,7 @@ Partial Public Class Pnl_5072
     ''' </summary>
     Private Function UnitText(ByVal conn As String) As String
         Select Case conn
-            Case "TC", "RTD" : Return If(TemperatureScaleSelected = 0, "°F", "°C")
+            Case "TC", "RTD" : Return If(TemperatureScaleSelected = TTemperatureScale.Fahrenheit, "°F", "°C")
             Case "Resistance" : Return "Ω"
             Case "Potentiometer" : Return "%"
             Case "Voltage" : Return "mV"
