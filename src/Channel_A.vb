@@ -5,14 +5,9 @@ Module Channel_A
     ''' </summary>
     Friend Sub Input_Debug()
         If FormMain.Main_Pnl_5072.CBox_Input_A_Switch.Checked Then
-            Dim Value As String = ""
             ' Non-numeric text is replaced with 0 in the box itself, so the value passed on below
             ' is a number the user can also see.
             If Not IsNumber(FormMain.Main_Pnl_5072.txt_Forced_Value_A.Text) Then FormMain.Main_Pnl_5072.txt_Forced_Value_A.Text = 0
-            Value = FormMain.Main_Pnl_5072.txt_Forced_Value_A.Text
-            If Value = "" Then
-                Value = 0
-            End If
             D5072Info.DebugInfo.ForcedValue_A.value = FormMain.Main_Pnl_5072.txt_Forced_Value_A.Text
         End If
     End Sub

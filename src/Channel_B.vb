@@ -7,14 +7,9 @@ Module Channel_B
     Friend Sub Input_Debug_ChB()
 
         If FormMain.Main_Pnl_5072.CBox_Input_B_Switch.Checked Then
-            Dim Value As String = ""
             ' Non-numeric text is replaced with 0 in the box itself, so the value passed on below
             ' is a number the user can also see.
             If Not IsNumber(FormMain.Main_Pnl_5072.txt_Forced_Value_B.Text) Then FormMain.Main_Pnl_5072.txt_Forced_Value_B.Text = 0
-            Value = FormMain.Main_Pnl_5072.txt_Forced_Value_B.Text
-            If Value = "" Then
-                Value = 0
-            End If
             D5072Info.DebugInfo.ForcedValue_B.value = FormMain.Main_Pnl_5072.txt_Forced_Value_B.Text
         End If
     End Sub

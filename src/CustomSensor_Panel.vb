@@ -67,7 +67,7 @@ Public Class CustomSensor_Panel
             D5072Info.ConfigInfo.CustomData.value = Tmin
         Else
             ' Negative temperatures go out as 16-bit two's complement, so -50 is sent as 65486.
-            D5072Info.ConfigInfo.CustomData.value = CInt(Tmin + 65536)
+            D5072Info.ConfigInfo.CustomData.value = Tmin + 65536
         End If
         D5072Info.ConfigInfo.sEpWrite.value = &H5
         D5072Info.ConfigInfo.CustomAddr.WriteToSerial()
@@ -79,7 +79,7 @@ Public Class CustomSensor_Panel
         If Tmax >= 0 Then
             D5072Info.ConfigInfo.CustomData.value = Tmax
         Else
-            D5072Info.ConfigInfo.CustomData.value = CInt(Tmax + 65536)
+            D5072Info.ConfigInfo.CustomData.value = Tmax + 65536
         End If
         D5072Info.ConfigInfo.sEpWrite.value = &H5
         D5072Info.ConfigInfo.CustomAddr.WriteToSerial()

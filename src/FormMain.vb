@@ -332,8 +332,7 @@ Public Class FormMain
             ' Only the first command-line argument is examined. It must have the form "pwd=Debug"
             ' or "pwd=Coll", matched case-sensitively under Option Compare Binary. Any other value
             ' leaves SelectedPwd and the tab layout untouched.
-            Dim strPwd As String = My.Application.CommandLineArgs.Item(0)
-            pwd = Split(strPwd, "=")
+            pwd = Split(My.Application.CommandLineArgs.Item(0), "=")
             ' Text after a second "=" is ignored. "pwd=Debug=x" still selects debug mode because
             ' only items 0 and 1 are read.
             If pwd.Length >= 2 Then

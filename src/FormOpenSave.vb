@@ -151,7 +151,6 @@ Public Class FormOpenSave
     Private Sub Form_Load(ByVal sender As Object, _
         ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim drlist As DriveInfo() = Nothing
         TreeImages = New ImageList
 
         TreeImages.Images.Add(My.Resources.FolderClosed)
@@ -160,8 +159,7 @@ Public Class FormOpenSave
         TreeFiles.ImageList = TreeImages
         TreeFiles.TreeViewNodeSorter = New NodeSorter
         TreeFiles.Nodes.Clear()
-        drlist = System.IO.DriveInfo.GetDrives
-        For Each drinf In drlist
+        For Each drinf In System.IO.DriveInfo.GetDrives
             Dim destnode As New TreeNode
             ' The trailing backslash is dropped from the text so FullPath joins cleanly, e.g.
             ' "C:\" becomes "C:".

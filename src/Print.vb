@@ -48,8 +48,7 @@ Handles Document.PrintPage
                 PageCount = 2
         End Select
 
-        Dim s As String = Now.Year.ToString + " "
-        Dim d As String = s & GetMonthName(Now.Month) & " " & Format(Now.Day, "00")
+        Dim d As String = Now.Year.ToString + " " & GetMonthName(Now.Month) & " " & Format(Now.Day, "00")
 
         ' Printer page units default to hundredths of an inch. This scale makes one unit 1 mm, so
         ' every coordinate below is in millimetres.

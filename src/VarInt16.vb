@@ -99,12 +99,12 @@ Public Class VarInt16
         ' CShort throws if value is outside -32768..32767.
         Dim valueshort As Short = CShort(Me.value)
         ReadFromSerial = Serial.SerialReadInt16(Me.serialcode, valueshort)
-        Me.value = CShort(valueshort)
+        Me.value = valueshort
     End Function
     Friend Function WriteToSerial() As Boolean
         Dim valueshort As Short = CShort(Me.value)
         WriteToSerial = Serial.SerialWriteInt16(Me.serialcode, valueshort)
-        Me.value = CInt(valueshort)
+        Me.value = valueshort
     End Function
     Friend Sub ReadFromFile(ByVal br As System.IO.BinaryReader)
         ' The file holds four bytes and must match WriteToFile.

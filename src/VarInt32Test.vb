@@ -88,12 +88,12 @@ Public Class VarInt32Test
         Dim valueInteger As Integer = CInt(Me.value)
         ReadFromSerial = Serial.SerialReadInt32(Me.serialcode, valueInteger)
         ' value is copied back from valueInteger whether or not the serial call succeeded.
-        Me.value = CLng(valueInteger)
+        Me.value = valueInteger
     End Function
     Friend Function WriteToSerial() As Boolean
         Dim valueInteger As Integer = CInt(Me.value)
         WriteToSerial = Serial.SerialWriteInt32(Me.serialcode, valueInteger)
-        Me.value = CLng(valueInteger)
+        Me.value = valueInteger
     End Function
     Friend Sub ReadFromFile(ByVal br As System.IO.BinaryReader)
         ' The file holds eight bytes and must match WriteToFile.

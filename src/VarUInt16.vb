@@ -58,7 +58,7 @@ Public Class VarUInt16
     ''' gives "0.05".
     ''' </summary>
     Friend Function ToStringFormat(ByVal ndec As Integer) As String
-        Dim valuedummy As Integer = CInt(System.Math.Abs(CLng(Me.value)))
+        Dim valuedummy As Integer = CInt(Me.value)
         Dim stringdummy As String = Convert.ToString(valuedummy)
         '
         If ndec > 0 Then
@@ -89,12 +89,12 @@ Public Class VarUInt16
         Dim valueshort As UInt16 = CUShort(Me.value)
         ReadFromSerial = Serial.SerialReadUInt16(Me.serialcode, valueshort)
         ' value is copied back from valueshort whether or not the read succeeded.
-        Me.value = CUInt(valueshort)
+        Me.value = valueshort
     End Function
     Friend Function WriteToSerial() As Boolean
         Dim valueshort As UInt16 = CUShort(Me.value)
         WriteToSerial = Serial.SerialWriteUInt16(Me.serialcode, valueshort)
-        Me.value = CUInt(valueshort)
+        Me.value = valueshort
     End Function
     Friend Sub ReadFromFile(ByVal br As System.IO.BinaryReader)
         ' Both sides use four bytes: UInt32 is written and Int32 is read back.
